@@ -1,0 +1,4 @@
+Partial Class FormUICrawlerClient
+    Inherits System.Windows.Forms.Form
+
+End Class
