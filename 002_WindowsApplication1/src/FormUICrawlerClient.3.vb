@@ -122,7 +122,7 @@ Partial Public Class FormUICrawlerClient
         G11n.Reg_Delete("Software\UIC\Info", "7")
         G11n.Reg_Delete("Software\UIC\Info", "8")
 
-        Select Case PSQL
+        Select Case PSQL IsNot Nothing
             Case True
         End Select
 

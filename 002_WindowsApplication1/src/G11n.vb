@@ -219,10 +219,17 @@ Public Class G11n
         End Try
     End Function
 
+    Public Shared LoginInfo_PSQLROOT As LoginInfost
+    Public Shared PostgreSQLPath_root As String
+
     Public Shared Function PSQL_dos_execute(ByVal LoginInfo_temp As LoginInfost, ByVal dos_command_str2 As String) As Boolean
+        Return PSQL_dos_execute(Reg_Read("SOFTWARE\PostgreSQL\Installations\postgresql-8.4", "Base Directory") + "\bin", LoginInfo_temp, dos_command_str2)
+    End Function
+
+    Public Shared Function PSQL_dos_execute(ByVal PSQLpath_temp As String, ByVal LoginInfo_temp As LoginInfost, ByVal dos_command_str2 As String) As Boolean
         Dim MyProcessInfo As New ProcessStartInfo()
         Dim Result2 As Boolean = True
-        Dim PSQLpath As String = Reg_Read("SOFTWARE\PostgreSQL\Installations\postgresql-8.4", "Base Directory") + "\bin\"
+        Dim PSQLpath As String = PSQLpath_temp + "\"
         Dim dos_command_str As String
         Dim Process1 As Process
 
