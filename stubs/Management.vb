@@ -1,0 +1,44 @@
+' Stand-in for System.Management (WMI): under Mono ManagementObjectSearcher.Get is not implemented.
+' It answers the one query the programs make, Win32_NetworkAdapterConfiguration where MACAddress is
+' not null, from this machine's real network adapters (System.Net.NetworkInformation).
+Imports System.Net.NetworkInformation
+
+Namespace Global.System.Management
+
+    Public Class ManagementObjectSearcher
+        Public Sub New(ByVal queryString As String)
+        End Sub
+
+        Public Function [Get]() As ManagementObjectCollection
+            Dim adapters As New ManagementObjectCollection
+            For Each nic In NetworkInterface.GetAllNetworkInterfaces()
+                Dim mac = nic.GetPhysicalAddress().GetAddressBytes()
+                If mac.Length = 0 OrElse mac.All(Function(b) b = 0) Then Continue For
+                Dim addresses = nic.GetIPProperties().UnicastAddresses
+                Dim adapter As New ManagementObject
+                adapter.Properties("MacAddress") = String.Join(":", mac.Select(Function(b) b.ToString("X2")))
+                adapter.Properties("IPEnabled") = addresses.Count > 0
+                adapter.Properties("IPAddress") = addresses.Select(Function(a) a.Address.ToString()).ToArray()
+                adapter.Properties("IPSubnet") = addresses.Select(Function(a) If(a.IPv4Mask Is Nothing, "", a.IPv4Mask.ToString())).ToArray()
+                adapter.Properties("DNSHostName") = Net.Dns.GetHostName()
+                adapters.Add(adapter)
+            Next
+            Return adapters
+        End Function
+    End Class
+
+    Public Class ManagementObjectCollection
+        Inherits Collections.ObjectModel.Collection(Of ManagementObject)
+    End Class
+
+    Public Class ManagementObject
+        Public ReadOnly Properties As New Dictionary(Of String, Object)(StringComparer.OrdinalIgnoreCase)
+
+        Default Public ReadOnly Property Item(ByVal propertyName As String) As Object
+            Get
+                Return Properties(propertyName)
+            End Get
+        End Property
+    End Class
+
+End Namespace
