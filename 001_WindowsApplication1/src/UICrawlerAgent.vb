@@ -344,6 +344,7 @@ Public Class UICrawlerAgent
                 LoginInfo.UserLawPassword = password_lw
 
                 LoginInfo.UserPassword = LoginInfo.UserLawPassword
+                LoginInfo_LS = LoginInfo
                 G11n.PostgreSQLPath_root = postgrelocalpassword
                 DataStoreServerAddUser = adduser
 
@@ -824,12 +825,12 @@ Public Class UICrawlerAgent
             System.IO.File.Delete(".\UI_Execute_temp")
 
             If (testmode) Then
-                Dim exeName As String = """" & AgentPath & "UWSC.exe"""
+                Dim exeName As String = AgentPath & "UWSC.exe"
                 Dim fileName As String = """" & AgentPath & "UIRunner.uws"""
                 Process.Start(exeName, fileName)
                 steplimit_temp = steplimit_temp + 1
             Else
-                Dim exeName As String = """" & AgentPath & "UIRunner.exe"""
+                Dim exeName As String = AgentPath & "UIRunner.exe"
                 Dim fileName As String = "steps.uir uiresult.txt temp.bmp temp.jpg"
                 Process.Start(exeName, fileName)
             End If
@@ -962,12 +963,12 @@ Public Class UICrawlerAgent
                 System.IO.File.Delete(UIFileNameResult_full)
                 'Execute UIExecute
                 If (testmode) Then
-                    Dim exeName As String = """" & AgentPath & "UWSC.exe"""
+                    Dim exeName As String = AgentPath & "UWSC.exe"
                     Dim fileName As String = """" & AgentPath & "UIRunner.uws"""
                     Process.Start(exeName, fileName)
                     steplimit_temp = steplimit_temp + 1
                 Else
-                    Dim exeName As String = """" & AgentPath & "UIRunner.exe"""
+                    Dim exeName As String = AgentPath & "UIRunner.exe"
                     Dim fileName As String = "steps.uir uiresult.txt temp.bmp temp.jpg"
                     Process.Start(exeName, fileName)
                 End If
@@ -1133,6 +1134,7 @@ Public Class UICrawlerAgent
         LoginInfo.UserId = LocalAccount_temp
         LoginInfo.UserLawPassword = password_postgres_temp
         LoginInfo.UserPassword = LoginInfo.UserLawPassword
+        LoginInfo_LS = LoginInfo
         G11n.PostgreSQLPath_root = postgrelocalpassword_temp
         taskpath_root = uicshare_path_temp
         Me.Show()

@@ -2,16 +2,8 @@ Imports Microsoft.Win32
 
 Public Class SettingsTests
 
-    Private Shared Function OpenAgent() As UICrawlerAgent
-        Dim f As New UICrawlerAgent()
-        f.Show()
-        Application.DoEvents()
-        Return f
-    End Function
-
     <Fact>
     Public Sub OpensWithDefaultsWhenNothingIsSaved()
-        Registry.CurrentUser.DeleteSubKeyTree("Software\UICA", False)
         Dim f = OpenAgent()
         Assert.True(f.Visible)
         Assert.Equal("localhost", f.TextBoxDataStoreServerName.Text)
@@ -63,6 +55,54 @@ Public Class SettingsTests
         Application.DoEvents()
         Assert.Empty(Application.OpenForms.OfType(Of UICrawlerAgentAboutBox)())
         f.Close()
+    End Sub
+
+End Class
+
+Public Class ConnectTests
+
+    <Fact>
+    Public Sub ConnectToServerSavesTheSettingsMakesTheShareAndPolls()
+        MakeUser("uictest_agent", "agent pw")
+        Dim agent = OpenAgent()
+        FillSettings(agent, False, "uictest_agent", "agent pw")
+        agent.OK.PerformClick()
+        Application.DoEvents()
+
+        Assert.False(agent.Visible)
+        Assert.True(agent.Timer1.Enabled)
+        Assert.True(IO.Directory.Exists(IO.Path.Combine(SharePath, "uictest_agent", Net.Dns.GetHostName())))
+        Dim shortcut = IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory), "UICrawler Shared Folder.lnk")
+        Assert.Contains(IO.Path.Combine(SharePath, "uictest_agent"), IO.File.ReadAllText(shortcut).Replace("\", "/"))
+        Dim saved = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\UICA\Save")
+        Assert.Equal("uictest_agent", saved.GetValue("6"))
+        Assert.Equal("agent pw", G11n.DecryptString(saved.GetValue("7"), agent.public_key))
+        Assert.Equal("0", saved.GetValue("12"))
+        Assert.Contains(SharePath, FtpUserLine("uictest_agent"))
+        agent.Timer1.Stop()
+    End Sub
+
+    <Fact>
+    Public Sub AnEmptyFieldTurnsPinkAndNothingHappens()
+        Dim agent = OpenAgent()
+        FillSettings(agent, False, "", "pw")
+        agent.OK.PerformClick()
+        Assert.Equal(Color.LightPink, agent.TextBoxUsername.BackColor)
+        Assert.Equal(SystemColors.Window, agent.TextBoxPassword.BackColor)
+        Assert.True(agent.Visible)
+        Assert.False(agent.Timer1.Enabled)
+        Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\UICA\Save"))
+    End Sub
+
+    <Fact>
+    Public Sub CancelHidesAndLoginInfoShowsTheSettingsAgain()
+        Dim agent = OpenAgent()
+        agent.Timer1.Start()
+        agent.Cancel.PerformClick()
+        Assert.False(agent.Visible)
+        Assert.False(agent.Timer1.Enabled)
+        agent.ToolStripMenuItemLoginInfo.PerformClick()
+        Assert.True(agent.Visible)
     End Sub
 
 End Class

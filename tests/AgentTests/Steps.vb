@@ -1,0 +1,110 @@
+Imports System.IO
+Imports Microsoft.Win32
+Imports Npgsql
+
+' What the tests do as a user would, and the data store checks they make.
+Module Steps
+
+    Public Const PostgresPassword As String = "postgres"
+    Public Const PostgresBin As String = "/usr/lib/postgresql/15/bin"
+    Public ReadOnly SharePath As String = Path.Combine(Path.GetTempPath(), "uic-tests-share")
+
+    ' The Agent as the program starts it (its default instance), with nothing saved.
+    Public Function OpenAgent() As UICrawlerAgent
+        Registry.CurrentUser.DeleteSubKeyTree("Software\UICA", False)
+        WindowsApplication1.My.MyProject.Forms.UICrawlerAgentUsers = Nothing
+        WindowsApplication1.My.MyProject.Forms.UICrawlerAgent = Nothing
+        Dim agent = WindowsApplication1.My.MyProject.Forms.UICrawlerAgent
+        agent.Show()
+        Application.DoEvents()
+        Return agent
+    End Function
+
+    Public Sub FillSettings(agent As UICrawlerAgent, addUsers As Boolean, user As String, password As String)
+        If addUsers Then agent.RadioButtonAddUsers.Checked = True Else agent.RadioButtonConnecttoServer.Checked = True
+        agent.TextBoxDataStoreServerName.Text = "localhost"
+        agent.TextBoxDataStoreServerPortNumber.Text = "5432"
+        agent.TextBoxUsername.Text = user
+        agent.TextBoxPassword.Text = password
+        agent.TextBoxPostgrePath.Text = PostgresBin
+        agent.TextBoxUICSharePath.Text = SharePath
+    End Sub
+
+    ' Settings OK as postgres: the Users window.
+    Public Function OpenUsersWindow() As UICrawlerAgentUsers
+        Dim agent = OpenAgent()
+        FillSettings(agent, True, "postgres", PostgresPassword)
+        agent.OK.PerformClick()
+        Application.DoEvents()
+        Return Application.OpenForms.OfType(Of UICrawlerAgentUsers)().Single()
+    End Function
+
+    Public Sub SubmitUser(users As UICrawlerAgentUsers, name As String, password As String, memo As String)
+        users.TextBoxUsersUserName.Text = name
+        users.TextBoxUsersPassword.Text = password
+        users.TextBoxUsersMemo.Text = memo
+        users.ButtonUsersSubmit.PerformClick()
+    End Sub
+
+    ' A user made through the Users window, as the Agent's admin does it.
+    Public Sub MakeUser(name As String, password As String)
+        DropUser(name)
+        Dim users = OpenUsersWindow()
+        SubmitUser(users, name, password, "made by a test")
+        users.Close()
+        WindowsApplication1.My.MyProject.Forms.UICrawlerAgent.Timer1.Stop()
+    End Sub
+
+    Public Sub DropUser(name As String)
+        Try
+            Execute("postgres", "delete from userinfomain where username = @p0", name)
+        Catch ex As PostgresException
+        End Try
+        Execute("postgres", "drop database if exists " & name)
+        Execute("postgres", "drop role if exists " & name)
+    End Sub
+
+    Public Function Execute(database As String, sql As String, ParamArray values() As Object) As Object
+        NpgsqlConnection.ClearAllPools()
+        Using conn As New NpgsqlConnection("server=localhost;port=5432;user id=postgres;password=" & PostgresPassword & ";database=" & database)
+            conn.Open()
+            Using cmd As New NpgsqlCommand(sql, conn)
+                For i = 0 To values.Length - 1
+                    cmd.Parameters.AddWithValue("p" & i, values(i))
+                Next
+                Return cmd.ExecuteScalar()
+            End Using
+        End Using
+    End Function
+
+    ' Runs the action, closes the message box it shows and returns the box's caption and text.
+    Public Function MessageBoxOf(action As Action) As String
+        Dim shown As String = Nothing
+        Dim closer As New Timer With {.Interval = 100}
+        AddHandler closer.Tick,
+            Sub()
+                For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
+                    Dim field = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                    shown = box.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(box)))
+                    box.Close()
+                    closer.Stop()
+                Next
+            End Sub
+        closer.Start()
+        action()
+        closer.Stop()
+        Return shown
+    End Function
+
+    ' Lines of the FTP stand-in's users file (its account tools run without being waited for).
+    Public Function FtpUserLine(name As String, Optional present As Boolean = True) As String
+        Dim file = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "uicrawler", "ftpusers")
+        For tries = 1 To 50
+            Dim line = If(IO.File.Exists(file), IO.File.ReadAllLines(file).FirstOrDefault(Function(l) l.Split(vbTab(0))(0) = name), Nothing)
+            If (line IsNot Nothing) = present Then Return line
+            Threading.Thread.Sleep(100)
+        Next
+        Return If(present, Nothing, "still there")
+    End Function
+
+End Module
