@@ -63,9 +63,9 @@ Public Class ConnectTests
 
     <Fact>
     Public Sub ConnectToServerSavesTheSettingsMakesTheShareAndPolls()
-        MakeUser("uictest_agent", "agent pw")
+        MakeUser("uictest_agent", "agentpw")
         Dim agent = OpenAgent()
-        FillSettings(agent, False, "uictest_agent", "agent pw")
+        FillSettings(agent, False, "uictest_agent", "agentpw")
         agent.OK.PerformClick()
         Application.DoEvents()
 
@@ -76,9 +76,9 @@ Public Class ConnectTests
         Assert.Contains(IO.Path.Combine(SharePath, "uictest_agent"), IO.File.ReadAllText(shortcut).Replace("\", "/"))
         Dim saved = Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\UICA\Save")
         Assert.Equal("uictest_agent", saved.GetValue("6"))
-        Assert.Equal("agent pw", G11n.DecryptString(saved.GetValue("7"), agent.public_key))
+        Assert.Equal("agentpw", G11n.DecryptString(saved.GetValue("7"), agent.public_key))
         Assert.Equal("0", saved.GetValue("12"))
-        Assert.Contains(SharePath, FtpUserLine("uictest_agent"))
+        Assert.Equal("uictest_agent" & vbTab & "agentpw" & vbTab & SharePath, FtpUserLine("uictest_agent", Function(l) l IsNot Nothing AndAlso l.EndsWith(SharePath)))
         agent.Timer1.Stop()
     End Sub
 

@@ -96,15 +96,17 @@ Module Steps
         Return shown
     End Function
 
-    ' Lines of the FTP stand-in's users file (its account tools run without being waited for).
-    Public Function FtpUserLine(name As String, Optional present As Boolean = True) As String
+    ' The FTP stand-in's users file line of a user, once it meets the condition (the account tools
+    ' run without being waited for); Nothing when the user has none.
+    Public Function FtpUserLine(name As String, condition As Func(Of String, Boolean)) As String
         Dim file = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "uicrawler", "ftpusers")
+        Dim line As String = Nothing
         For tries = 1 To 50
-            Dim line = If(IO.File.Exists(file), IO.File.ReadAllLines(file).FirstOrDefault(Function(l) l.Split(vbTab(0))(0) = name), Nothing)
-            If (line IsNot Nothing) = present Then Return line
+            line = If(IO.File.Exists(file), IO.File.ReadAllLines(file).FirstOrDefault(Function(l) l.StartsWith(name & vbTab)), Nothing)
+            If condition(line) Then Exit For
             Threading.Thread.Sleep(100)
         Next
-        Return If(present, Nothing, "still there")
+        Return line
     End Function
 
 End Module

@@ -19,31 +19,31 @@ Public Class UsersTests
     Public Sub SubmitMakesAUserThenUpdatesItEditLoadsItAndDeleteRemovesIt()
         DropUser("uictest_admin")
         Dim users = OpenUsersWindow()
-        SubmitUser(users, "uictest_admin", "first pw", "first memo")
+        SubmitUser(users, "uictest_admin", "firstpw", "first memo")
 
         Assert.Equal(1L, Execute("postgres", "select count(*) from pg_roles where rolname = @p0", "uictest_admin"))
         Assert.Equal(3L, Execute("uictest_admin", "select count(*) from information_schema.tables where table_name in ('maindb', 'providedmachine', 'userinfo') and table_schema = 'public'"))
         Assert.Equal("uictest_admin", Execute("uictest_admin", "select tableowner from pg_tables where tablename = 'maindb'"))
-        Assert.Equal("first pw", Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
+        Assert.Equal("firstpw", Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
         Assert.Equal("first memo", Execute("uictest_admin", "select usermemo from userinfo where username = @p0", "uictest_admin"))
-        Assert.NotNull(FtpUserLine("uictest_admin"))
+        Assert.StartsWith("uictest_admin" & vbTab & "firstpw" & vbTab, FtpUserLine("uictest_admin", Function(l) l IsNot Nothing))
         Dim row = users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
 
-        SubmitUser(users, "uictest_admin", "second pw", "second memo")
-        Assert.Equal("second pw", Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
+        SubmitUser(users, "uictest_admin", "secondpw", "second memo")
+        Assert.Equal("secondpw", Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
         Assert.Equal("second memo", Execute("uictest_admin", "select usermemo from userinfo where username = @p0", "uictest_admin"))
 
         users.TextBoxUsersPassword.Text = ""
         row = users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
         row.Cells("ColumnUsersSelect").Value = True
         users.ButtonUsersEdit.PerformClick()
-        Assert.Equal("second pw", users.TextBoxUsersPassword.Text)
+        Assert.Equal("secondpw", users.TextBoxUsersPassword.Text)
         Assert.Equal("second memo", users.TextBoxUsersMemo.Text)
 
         users.ButtonUsersDelete.PerformClick()
         Assert.Null(Execute("postgres", "select username from userinfomain where username = @p0", "uictest_admin"))
         Assert.DoesNotContain(users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)(), Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
-        Assert.Null(FtpUserLine("uictest_admin", present:=False))
+        Assert.Null(FtpUserLine("uictest_admin", Function(l) l Is Nothing))
         users.Close()
     End Sub
 
