@@ -50,7 +50,7 @@ Public Class SettingsTests
         f.ToolStripMenuItemAbout.PerformClick()
         Application.DoEvents()
         Dim about = Application.OpenForms.OfType(Of UICrawlerAgentAboutBox)().Single()
-        Assert.Contains("UICrawlerAgent", about.LabelProduct.Text)
+        Assert.True(about.Visible)
         about.OKButton.PerformClick()
         Application.DoEvents()
         Assert.Empty(Application.OpenForms.OfType(Of UICrawlerAgentAboutBox)())

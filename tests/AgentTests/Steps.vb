@@ -56,11 +56,12 @@ Module Steps
     End Sub
 
     Public Sub DropUser(name As String)
+        If G11n.PSQL IsNot Nothing Then G11n.PSQL.Close()
         Try
             Execute("postgres", "delete from userinfomain where username = @p0", name)
         Catch ex As PostgresException
         End Try
-        Execute("postgres", "drop database if exists " & name)
+        Execute("postgres", "drop database if exists " & name & " with (force)")
         Execute("postgres", "drop role if exists " & name)
     End Sub
 
