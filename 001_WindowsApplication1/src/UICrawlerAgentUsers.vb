@@ -291,7 +291,7 @@ Public Class UICrawlerAgentUsers
             sqlcmd = "select * from userinfo;"
             'Store to the list
             If PSQLExistTable(LoginInfo_PSQLROOT, username, sqlcmd) = False Then
-                sqlcmd = "create table userinfo(username varchar(32) primary key, userpassword text, registration text, usermemo text, steplimit int, machinelimit int, expirationdate date, expired int, accessdate timestamp DEFAULT CURRENT_TIMESTAMP, createdate timestamp DEFAULT CURRENT_TIMESTAMP);"
+                sqlcmd = "create table userinfo(username varchar(32) primary key, userpassword text, registration text, usermemo text, steplimit int, machinelimit int, expirationdate date, expired int, accessdate timestamp DEFAULT CURRENT_TIMESTAMP, createdate timestamp DEFAULT CURRENT_TIMESTAMP, updatestatus int);"
                 sqlcmd &= "ALTER TABLE userinfo OWNER TO " & username & ";"
                 'table作成の場合はプライベートに
                 PSQLConnectExecute(LoginInfo_PSQLROOT, username, sqlcmd)

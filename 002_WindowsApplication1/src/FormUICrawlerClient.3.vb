@@ -51,6 +51,7 @@ Partial Public Class FormUICrawlerClient
             Logininfo.UserId = tempusername.ToLower
             Logininfo.UserLawPassword = tempenckey
             Logininfo.UserPassword = tempenckey
+            Logininfo_LS = Logininfo
             UserRegistration = tempregist
             TextBoxUserInformationDataStoreServerAddress.Text = tempserveraddress
             TextBoxUserInformationDataStoreServerPortNumber.Text = tempserverport

@@ -157,7 +157,7 @@ Partial Public Class FormUICrawlerClient
                 ' Kind, kinds id and UI number are copied from the parent, and the parent id is
                 ' stored with the new row.
                 sqlstr = "insert into " & AppTableName & " values(" & new_id & ", " & CombinationViewMainID & ", " & Trim(Str(l_life)) _
-                    & ", " & Trim(Str(strKINDSID)) & ", '" & Replace(strKINDS, "'", "''") & "'," & Trim(Str(struinum)) & ", '" & strEditedUITEXT & "', " & parent_id _
+                    & ", " & Trim(Str(strKINDSID)) & ", '" & Replace(strKINDS, "'", "''") & "'," & Trim(Str(struinum)) & ", '" & strEditedUITEXT & "', 0, " & parent_id _
                     & ", NOW(), NOW(), 0, '', '', 0, 0, 0, 0, 0);"
 
                 G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)

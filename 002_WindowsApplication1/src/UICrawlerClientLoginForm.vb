@@ -62,6 +62,7 @@ Public Class UICrawlerClientLoginForm
             FormUICrawlerClient.Logininfo.UserId = DBhostu_c.ToLower
             FormUICrawlerClient.Logininfo.UserLawPassword = DBHostl
             FormUICrawlerClient.Logininfo.UserPassword = FormUICrawlerClient.Logininfo.UserLawPassword
+            FormUICrawlerClient.Logininfo_LS = FormUICrawlerClient.Logininfo
 
             Dim sql As String
 
