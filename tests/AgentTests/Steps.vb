@@ -5,7 +5,6 @@ Imports Npgsql
 ' What the tests do as a user would, and the data store checks they make.
 Module Steps
 
-    Public Const PostgresPassword As String = "postgres"
     Public Const PostgresBin As String = "/usr/lib/postgresql/15/bin"
     Public ReadOnly SharePath As String = Path.Combine(Path.GetTempPath(), "uic-tests-share")
 
@@ -64,38 +63,6 @@ Module Steps
         Execute("postgres", "drop database if exists " & name & " with (force)")
         Execute("postgres", "drop role if exists " & name)
     End Sub
-
-    Public Function Execute(database As String, sql As String, ParamArray values() As Object) As Object
-        NpgsqlConnection.ClearAllPools()
-        Using conn As New NpgsqlConnection("server=localhost;port=5432;user id=postgres;password=" & PostgresPassword & ";database=" & database)
-            conn.Open()
-            Using cmd As New NpgsqlCommand(sql, conn)
-                For i = 0 To values.Length - 1
-                    cmd.Parameters.AddWithValue("p" & i, values(i))
-                Next
-                Return cmd.ExecuteScalar()
-            End Using
-        End Using
-    End Function
-
-    ' Runs the action, closes the message box it shows and returns the box's caption and text.
-    Public Function MessageBoxOf(action As Action) As String
-        Dim shown As String = Nothing
-        Dim closer As New Timer With {.Interval = 100}
-        AddHandler closer.Tick,
-            Sub()
-                For Each box In Application.OpenForms.Cast(Of Form)().Where(Function(f) f.GetType().Name = "MessageBoxForm").ToList()
-                    Dim field = box.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
-                    shown = box.Text & ": " & If(field Is Nothing, "", CStr(field.GetValue(box)))
-                    box.Close()
-                    closer.Stop()
-                Next
-            End Sub
-        closer.Start()
-        action()
-        closer.Stop()
-        Return shown
-    End Function
 
     ' The FTP stand-in's users file line of a user, once it meets the condition (the account tools
     ' run without being waited for); Nothing when the user has none.
