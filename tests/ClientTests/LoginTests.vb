@@ -1,0 +1,29 @@
+Imports Microsoft.Win32
+
+Public Class LoginTests
+
+    <Fact>
+    Public Sub AGoodLoginEnablesTheWindowListsTheJobsAndIsSaved()
+        Dim client = LoggedInClient()
+        Assert.True(client.Enabled)
+        Assert.Empty(Application.OpenForms.OfType(Of UICrawlerClientLoginForm)())
+        Assert.Equal(2, client.DataGridViewExecute.Rows.Count)
+        Assert.Equal("Login", Registry.CurrentUser.OpenSubKey("Software\UIC\Info").GetValue("0"))
+        client.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AWrongPasswordOrAnEmptyFieldKeepsTheWindowDisabled()
+        MakeUser()
+        Dim client = OpenClient()
+        Assert.Equal("Account Error: Connection Failed.", MessageBoxOf(Sub() LogIn(User, "wrong password")))
+        Assert.False(client.Enabled)
+        LogIn(User, "")
+        Dim form = Application.OpenForms.OfType(Of UICrawlerClientLoginForm)().Single()
+        Assert.Equal(Color.LightPink, form.PasswordTextBox.BackColor)
+        Assert.Equal(SystemColors.Window, form.UsernameTextBox.BackColor)
+        Assert.False(client.Enabled)
+        client.Close()
+    End Sub
+
+End Class
