@@ -67,7 +67,7 @@ Module Steps
     ' The FTP stand-in's users file line of a user, once it meets the condition (the account tools
     ' run without being waited for); Nothing when the user has none.
     Public Function FtpUserLine(name As String, condition As Func(Of String, Boolean)) As String
-        Dim file = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "uicrawler", "ftpusers")
+        Dim file = Environment.GetEnvironmentVariable("UIC_FTP_USERS")
         Dim line As String = Nothing
         For tries = 1 To 50
             line = If(IO.File.Exists(file), IO.File.ReadAllLines(file).FirstOrDefault(Function(l) l.StartsWith(name & vbTab)), Nothing)

@@ -5,7 +5,7 @@ Imports Npgsql
 ' What the tests do as a user would, and the data store checks they make.
 Module Steps
 
-    Public Const User As String = "uictest_client"
+    Public ReadOnly User As String = If(Environment.GetEnvironmentVariable("UIC_TEST_USER"), "uictest_client")
     Public Const Password As String = "clientpw"
 
     ' The user's role and database, made anew from user.sql.
