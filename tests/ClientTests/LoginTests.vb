@@ -13,16 +13,16 @@ Public Class LoginTests
     End Sub
 
     <Fact>
-    Public Sub AWrongPasswordOrAnEmptyFieldKeepsTheWindowDisabled()
+    Public Sub AWrongPasswordOrAnEmptyFieldKeepsTheLoginFormOpen()
         MakeUser()
         Dim client = OpenClient()
         Assert.Equal("Account Error: Connection Failed.", MessageBoxOf(Sub() LogIn(User, "wrong password")))
-        Assert.False(client.Enabled)
         LogIn(User, "")
         Dim form = Application.OpenForms.OfType(Of UICrawlerClientLoginForm)().Single()
         Assert.Equal(Color.LightPink, form.PasswordTextBox.BackColor)
         Assert.Equal(SystemColors.Window, form.UsernameTextBox.BackColor)
-        Assert.False(client.Enabled)
+        Assert.Empty(client.DataGridViewExecute.Rows)
+        Assert.Null(Microsoft.Win32.Registry.CurrentUser.OpenSubKey("Software\UIC\Info"))
         client.Close()
     End Sub
 

@@ -1,9 +1,8 @@
 Public Class WindowTests
 
     <Fact>
-    Public Sub TheWindowOpensDisabledUnderTheLoginFormWithItsFiveTabs()
+    Public Sub TheWindowOpensUnderTheLoginFormWithItsFiveTabs()
         Dim client = OpenClient()
-        Assert.False(client.Enabled)
         Assert.Equal("UICrawler", client.Text)
         Assert.True(Application.OpenForms.OfType(Of UICrawlerClientLoginForm)().Single().Visible)
         Assert.Equal({"Single View", "Combination View", "Execute", "Machine List", "User Information"},
