@@ -389,6 +389,8 @@ Partial Public Class FormUICrawlerClient
 
     Private Sub TabPageExecute_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageExecute.Enter
 
+        ' Mono also raises Enter when the focus moves between two controls on this page.
+        If TabPageExecute_flag = True Then Exit Sub
         ' The timer is stopped before the lists and grid are rebuilt. CheckBoxAutoReload_Controle
         ' runs only after the rebuild.
         TimerExecute.Enabled = False

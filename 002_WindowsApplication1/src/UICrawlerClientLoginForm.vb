@@ -89,6 +89,8 @@ Public Class UICrawlerClientLoginForm
 
                 ' left information
                 FormUICrawlerClient.Enabled = True
+                ' Mono leaves the shown main form's own window disabled (it takes no clicks); its XplatUI enables it.
+                GetType(Form).Assembly.GetType("System.Windows.Forms.XplatUI")?.GetMethod("EnableWindow", System.Reflection.BindingFlags.NonPublic Or System.Reflection.BindingFlags.Static)?.Invoke(Nothing, New Object() {FormUICrawlerClient.Handle, True})
                 FormUICrawlerClient.TextBoxUserInformationDataStoreServerAddress.Text = DBHosta
                 FormUICrawlerClient.TextBoxUserInformationDataStoreServerPortNumber.Text = DBHostp
 
