@@ -156,6 +156,8 @@ Public Class UICrawlerClientLoginForm
     '' Handler for Cancel click
     Private Sub Cancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel.Click
         Me.Close()
+        ' Mono ignores Close on a disabled form.
+        FormUICrawlerClient.Enabled = True
         FormUICrawlerClient.Close()
     End Sub
 

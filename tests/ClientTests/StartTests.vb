@@ -23,4 +23,11 @@ Public Class StartTests
         Assert.Equal("Logoff", info.GetValue("0"))
     End Sub
 
+    <Fact>
+    Public Sub CancelOnTheLoginFormClosesTheWindowToo()
+        Dim client = OpenClient()
+        Application.OpenForms.OfType(Of UICrawlerClientLoginForm)().Single().Cancel.PerformClick()
+        Assert.True(client.IsDisposed)
+    End Sub
+
 End Class
