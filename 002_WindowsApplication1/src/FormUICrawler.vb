@@ -87,6 +87,7 @@ Partial Public Class FormUICrawlerClient
         ssql = "select * from providedmachine order by machinename;"
         If PSQLExistRecord(Logininfo, Logininfo.UserId, ssql) = True Then
             PSQLConnectExecute(Logininfo, Logininfo.UserId, ssql)
+            RemoveHandler DataGridViewFileUpload.CellValueChanged, AddressOf DataGridViewFileUpload_CellValueChanged
             While PSQLResult.Read
                 machinename_ = PSQLResult.Item("machinename")
                 machineowner_ = PSQLResult.Item("machineowner")
@@ -118,6 +119,7 @@ Partial Public Class FormUICrawlerClient
                 End With
 
             End While
+            AddHandler DataGridViewFileUpload.CellValueChanged, AddressOf DataGridViewFileUpload_CellValueChanged
 
         End If
 
@@ -215,7 +217,7 @@ Partial Public Class FormUICrawlerClient
     Private Sub ButtonFTPFileUpload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFTPFileUpload.Click
         Try
             Dim uploadfilename As String = TextBoxUploadFilePath.Text
-            Dim url As New Uri("ftp://" & FTPMachineName & "/" & uploadfilename.Substring(uploadfilename.LastIndexOf("\") + 1))
+            Dim url As New Uri("ftp://" & FTPMachineName & "/" & uploadfilename.Substring(uploadfilename.LastIndexOf(Path.DirectorySeparatorChar) + 1))
             Dim requestUpload As FtpWebRequest = CType(WebRequest.Create(url), FtpWebRequest)
 
 
