@@ -22,6 +22,7 @@ Partial Public Class FormUICrawlerClient
     Public CombinationViewMainAppKey As Hashtable = New Hashtable()
     Public realtime_count As Integer = 0
     Public TabPageExecute_flag As Boolean = False
+    Public TabPageSingleView_flag As Boolean = False
     ''' <summary>
     ''' Positions 7 and 8 are empty, which keeps Error at index 9.
     ''' </summary>

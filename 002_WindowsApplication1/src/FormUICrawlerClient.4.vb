@@ -272,6 +272,8 @@ Partial Public Class FormUICrawlerClient
 
 
     Private Sub TabPageView_Enter(sender As Object, e As EventArgs) Handles TabPageSingleView.Enter
+        If TabPageSingleView_flag = True Then Exit Sub
+        TabPageSingleView_flag = True
         SettingAutoTabIndex(Nothing)
 
         TimerExecute.Enabled = True
@@ -286,6 +288,10 @@ Partial Public Class FormUICrawlerClient
         SingleView_ExecuteButtonFormatting()
 
         CheckBoxSingleViewRealtime.Checked = False
+    End Sub
+
+    Private Sub TabPageView_Leave(sender As Object, e As EventArgs) Handles TabPageSingleView.Leave
+        TabPageSingleView_flag = False
     End Sub
 
     Private Sub ButtonExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewExpand.Click

@@ -62,6 +62,7 @@ Partial Public Class FormUICrawlerClient
         Dim selected_uikindsname As String
         Dim tree_node As TreeNode = e.Node
         SingleViewCurrentNodeName = tree_node.Name
+        CurrentNode = e.Node
         Dim current_xmlid As String = tree_node.Name
         Dim sql_text As String
         Dim selected_statusid As Integer
