@@ -1,0 +1,24 @@
+Imports System.Reflection
+
+' File dialogs answered as a user does it in Mono's dialog: the file name typed, then Open or Save.
+Module Dialogs
+
+    Public Sub FileDialogOf(dialog As FileDialog, fileName As String, action As Action)
+        Dim answer As New Timer With {.Interval = 100}
+        AddHandler answer.Tick,
+            Sub()
+                If Not CType(Part(dialog, "form"), Form).Visible Then Return
+                answer.Stop()
+                CType(Part(dialog, "fileNameComboBox"), ComboBox).Text = fileName
+                CType(Part(dialog, "openSaveButton"), Button).PerformClick()
+            End Sub
+        answer.Start()
+        action()
+        answer.Stop()
+    End Sub
+
+    Private Function Part(dialog As FileDialog, name As String) As Object
+        Return GetType(FileDialog).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(dialog)
+    End Function
+
+End Module
