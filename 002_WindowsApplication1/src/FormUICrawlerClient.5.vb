@@ -76,6 +76,7 @@ Partial Public Class FormUICrawlerClient
         Dim sqlstr As String = "select * from " & AppTableName & " where prvid = " & parent_id & ";"
         If PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
             Dim children_id As Integer
+            PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             While PSQLResult.Read = True
                 children_id = PSQLResult("id")
                 Delete_NodeRecord(children_id)

@@ -82,6 +82,9 @@ Public Class SingleViewTests
     <Fact>
     Public Sub DeleteNodeTakesItsChildrenAndDeleteChildrenKeepsTheNode()
         Dim client = SingleView()
+        ' Node 4 is left with one child, 6.
+        client.TreeViewSingleView.SelectedNode = Node(client, "5")
+        client.ButtonSingleViewDeleteNode.PerformClick()
         client.TreeViewSingleView.SelectedNode = Node(client, "4")
         client.ButtonSingleViewDeleteNode.PerformClick()
         Assert.Equal("1,2,3", Execute(User, "select string_agg(id::text, ',' order by id) from u1"))
