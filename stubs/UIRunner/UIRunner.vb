@@ -21,6 +21,10 @@
 '   Each block clicks the control of the current window with that kind, text and uinum
 '   (only these three are used). An enabled control with OPENS moves to that window;
 '   any other click leaves the window as it is.
+'   An EDIT block types its text into the window's EDIT with that uinum (its text is not
+'   matched): the window shown after it is a copy that holds the typed text in that EDIT.
+'   A block of the kinds that only wait, press keys or close (SLEEP, ACTIVE, KBD, SCKEYS,
+'   SCKEYC, SCKEYA, SCKEYW, BMPL, BMPR, CLOSE) leaves the window as it is.
 '   uinum numbers a window's lines (title first) as the Agent does when it stores them:
 '   1 + the highest uinum among the earlier lines that are EDIT or have the same kind and
 '   text, or 1 if there is none.
@@ -114,12 +118,25 @@ Module Runner
 
     End Function
 
+    ' The kinds of block that leave the window as it is
+    ReadOnly KeepKinds() As String = {"SLEEP", "ACTIVE", "KBD", "SCKEYS", "SCKEYC", "SCKEYA", "SCKEYW", "BMPL", "BMPR", "CLOSE"}
+
     ' Click the control with this kind, text and uinum; returns the window shown after the click
     Function Click(ByVal window As List(Of String()), ByVal kind As String, ByVal text As String, ByVal uinum As String) As List(Of String())
 
         Dim nums() As Integer = UINumbers(window)
+        Dim typed() As String
+
+        If Array.IndexOf(KeepKinds, Trim(kind)) >= 0 Then Return window
 
         For n = 1 To window.Count - 1
+            If Trim(kind) = "EDIT" And window(n)(0) = "EDIT" And nums(n) = Val(uinum) Then
+                typed = CType(window(n).Clone(), String())
+                typed(2) = text
+                window = New List(Of String())(window)
+                window(n) = typed
+                Return window
+            End If
             If window(n)(0) = Trim(kind) And window(n)(2) = text And nums(n) = Val(uinum) Then
                 If window(n)(1) = "1" And window(n)(3) <> "" Then Return GetWindow(window(n)(3))
                 Return window

@@ -86,6 +86,18 @@ Public Class CrawlTests
     End Sub
 
     <Fact>
+    Public Sub AnEditNodeIsCrawledToTheWindowHoldingItsText()
+        AddJob(ExampleApp, 1)
+        Assert.Equal(3, PollUntil(3, 9))
+        ' As Single View's Add Edit Node on the EDIT row Taro (id 4) stores it: Not Run
+        Execute(User, "insert into u1 values(9, 1, 2, 7, 'EDIT', 1, 'Jiro', 0, 4, NOW(), NOW(), 0, '', '', 0, 0, 0, 0, 0)")
+        Execute(User, "update maindb set statusid = 1, lifelimit = 3")
+        Agent.Timer1.Start()
+        Assert.Equal(3, PollUntil(3, 9))
+        Assert.Equal({"3 TITLE 1 Sample Main 9 12", "3 STATIC 1 Name: 9 14", "3 EDIT 1 Jiro 9 14"}, Tree().Where(Function(r) r.StartsWith("3 ")).Take(3))
+    End Sub
+
+    <Fact>
     Public Sub AMissingAppFileEndsInError()
         AddJob(Path.Combine(TaskFolder, "no such app.txt"), 3)
         Assert.Equal(9, PollUntil(3, 9))
