@@ -6,4 +6,5 @@ umask 077
 port=${UIC_FTP_PORT:-21}
 if ! (exec 3<>"/dev/tcp/127.0.0.1/$port") 2>/dev/null; then
     nohup "$stubs/ftpserver.py" >"${TMPDIR:-/tmp}/uicrawler-ftpserver.log" 2>&1 &
+    ftp_pid=$!
 fi
