@@ -139,7 +139,7 @@ Public Class UICrawlerAgent
         If strOS.IndexOf("2008") > 0 Then OS_type = True
         If strOS.IndexOf("Windows 7") > 0 Then OS_type = True
 
-        If (OS_type) Then
+        If (OS_type) AndAlso System.Net.Dns.GetHostEntry(MachineNameCol).AddressList.Length > 1 Then
             MachineIPCol = System.Net.Dns.GetHostEntry(MachineNameCol).AddressList(1).ToString
         Else
             MachineIPCol = System.Net.Dns.GetHostEntry(MachineNameCol).AddressList(0).ToString
@@ -720,7 +720,7 @@ Public Class UICrawlerAgent
                         mainapppath = mainapppath_temp
                         apppath = Trim(mainapppath_temp)
                         bmpdir = taskpath & "\screenshots" & "\" & appnameid
-                        If (System.IO.File.Exists(bmpdir)) Then
+                        If (System.IO.Directory.Exists(bmpdir)) Then
                             System.IO.Directory.Delete(bmpdir, True)
 
                         End If

@@ -109,9 +109,11 @@ Public Class UICrawlerAgentUsers
                 sqlcmd = "delete from userinfomain where username = '" & Replace(selectedusername, "'", "''") & "';"
                 PSQLConnectExecute(LoginInfo_PSQLROOT, DBName_uitest, sqlcmd)
 
-                '1.MariaDBへのユーザの削除
-                sqlcmd = "DELETE FROM user WHERE USER = '" & Replace(selectedusername, "'", "''") & "';flush privileges;"
-                PSQLConnectExecute(LoginInfo_PSQLROOT, "PSQL", sqlcmd)
+                '1.PostgreSQLのユーザの削除（ユーザーが所有するDBを先に削除）
+                sqlcmd = "drop database if exists " & selectedusername & " with (force);"
+                PSQLConnectExecute(LoginInfo_PSQLROOT, DBName_uitest, sqlcmd)
+                sqlcmd = "drop user if exists " & selectedusername & ";"
+                PSQLConnectExecute(LoginInfo_PSQLROOT, DBName_uitest, sqlcmd)
 
                 '2.FTPへのユーザの削除
                 Dim ftpaddcmd As String
@@ -138,7 +140,7 @@ Public Class UICrawlerAgentUsers
                     'Using公式　http://www.atmarkit.co.jp/fdotnet/dotnettips/098dbaccess/dbaccess.html
                     PSQLConnectExecute(LoginInfo_PSQLROOT, DBName_uitest, sqlcmd)
                     PSQLResult.Read()
-                    TextBoxUsersPassword.Text = CStr(PSQLResult("userpassword"))
+                    TextBoxUsersPassword.Text = ""
                     TextBoxUsersMemo.Text = CStr(PSQLResult("usermemo"))
                     TextBoxUsersUpdatedDate.Text = CStr(PSQLResult("accessdate"))
                     TextBoxUsersCreatedDate.Text = CStr(PSQLResult("createdate"))
@@ -194,7 +196,7 @@ Public Class UICrawlerAgentUsers
             Dim accessdate As String
             Dim createdate As String
 
-            username = TextBoxUsersUserName.Text
+            username = TextBoxUsersUserName.Text.ToLower
             user_password = TextBoxUsersPassword.Text
             usermemo = TextBoxUsersMemo.Text
             usermemo = Trim(Replace(usermemo, "'", "''"))
@@ -208,6 +210,7 @@ Public Class UICrawlerAgentUsers
 
             Dim username_sql As String = Replace(username, "'", "''")
             Dim user_password_sql As String = Replace(user_password, "'", "''")
+            Dim user_password_hash As String = HashPassword(user_password)
 
             If PSQLConnect(LoginInfo_PSQLROOT, username) = False Then
                 Dim db_cmd As String
@@ -223,7 +226,8 @@ Public Class UICrawlerAgentUsers
             tempsqlcmd = "create user " & username & " with password '" & user_password_sql & "';"
             PSQL_dos_execute(PostgreSQLPath_root, LoginInfo_PSQLROOT, tempsqlcmd)
             tempsqlcmd = "alter user " & username & " with password '" & user_password_sql & "';"
-            PSQL_dos_execute(PostgreSQLPath_root, LoginInfo_PSQLROOT, tempsqlcmd)
+            '既存ユーザーでパスワードが空の場合はパスワードを変えない
+            If user_password <> "" Then PSQL_dos_execute(PostgreSQLPath_root, LoginInfo_PSQLROOT, tempsqlcmd)
 
             '3.新ユーザーに権利を与える
             tempsqlcmd = "alter database " & username & " owner to " & username & ";"
@@ -234,10 +238,10 @@ Public Class UICrawlerAgentUsers
                 '既存ユーザーでの場合
                 ftpaddcmd = """C:\Program Files\Simple FTP Server\bin\"
                 ftpaddcmd &= "ftcmod.exe"" -u " & username & " -p " & QuoteArgument(user_password) & " -d ""\\ftpserver.example\ftp\LocalUser\" & username & """"
-                Doscmd_execute(ftpaddcmd)
+                If user_password <> "" Then Doscmd_execute(ftpaddcmd)
                 'ユーザ登録に成功したので、SQLにファイル名を記録する
                 sqlcmd = ""
-                sqlcmd &= "update userinfomain set userpassword = '" & user_password_sql & "' where username = '" & username_sql & "';"
+                If user_password <> "" Then sqlcmd &= "update userinfomain set userpassword = '" & user_password_hash & "' where username = '" & username_sql & "';"
                 sqlcmd &= "update userinfomain set registration = '" & registration & "' where username = '" & username_sql & "';"
                 sqlcmd &= "update userinfomain set usermemo = '" & usermemo & "' where username = '" & username_sql & "';"
                 sqlcmd &= "update userinfomain set steplimit = " & Trim(Str(steplimit)) & " where username = '" & username_sql & "';"
@@ -255,7 +259,7 @@ Public Class UICrawlerAgentUsers
                 sqlcmd = ""
                 sqlcmd &= "insert into userinfomain values('"
                 sqlcmd &= username_sql & "', '"
-                sqlcmd &= user_password_sql & "', '"
+                sqlcmd &= user_password_hash & "', '"
                 sqlcmd &= registration & "', '"
                 sqlcmd &= usermemo & "', "
                 sqlcmd &= Trim(Str(steplimit)) & ", "
@@ -329,6 +333,13 @@ Public Class UICrawlerAgentUsers
     'PostgreSQLの引用符なし識別子の規則（ユーザー名はロール名・DB名としてそのまま使う）
     Private Shared Function IsUnquotedIdentifier(name As String) As Boolean
         Return System.Text.RegularExpressions.Regex.IsMatch(name, "^[A-Za-z_\u0080-\uFFFF][A-Za-z0-9_$\u0080-\uFFFF]*$")
+    End Function
+
+    'パスワードはソルト付きハッシュ（PBKDF2）で保存する："ソルト:ハッシュ"（Base64）
+    Private Shared Function HashPassword(password As String) As String
+        Using pbkdf2 As New System.Security.Cryptography.Rfc2898DeriveBytes(password, 16, 10000)
+            Return Convert.ToBase64String(pbkdf2.Salt) & ":" & Convert.ToBase64String(pbkdf2.GetBytes(32))
+        End Using
     End Function
 
     'コマンドライン引数として1つの値を引用符で囲む

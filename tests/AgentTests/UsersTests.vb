@@ -24,27 +24,52 @@ Public Class UsersTests
         Assert.Equal(1L, Execute("postgres", "select count(*) from pg_roles where rolname = @p0", "uictest_admin"))
         Assert.Equal(3L, Execute("uictest_admin", "select count(*) from information_schema.tables where table_name in ('maindb', 'providedmachine', 'userinfo') and table_schema = 'public'"))
         Assert.Equal("uictest_admin", Execute("uictest_admin", "select tableowner from pg_tables where tablename = 'maindb'"))
-        Assert.Equal("firstpw", Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
+        Dim stored As String = Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin")
+        Assert.DoesNotContain("firstpw", stored)
         Assert.Equal("first memo", Execute("uictest_admin", "select usermemo from userinfo where username = @p0", "uictest_admin"))
         Assert.StartsWith("uictest_admin" & vbTab & "firstpw" & vbTab, FtpUserLine("uictest_admin", Function(l) l IsNot Nothing))
         Dim row = users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
 
         SubmitUser(users, "uictest_admin", "secondpw", "second memo")
-        Assert.Equal("secondpw", Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
+        Assert.NotEqual(stored, Execute("postgres", "select userpassword from userinfomain where username = @p0", "uictest_admin"))
         Assert.Equal("second memo", Execute("uictest_admin", "select usermemo from userinfo where username = @p0", "uictest_admin"))
 
         users.TextBoxUsersPassword.Text = ""
         row = users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
         row.Cells("ColumnUsersSelect").Value = True
         users.ButtonUsersEdit.PerformClick()
-        Assert.Equal("secondpw", users.TextBoxUsersPassword.Text)
+        Assert.Equal("", users.TextBoxUsersPassword.Text)
         Assert.Equal("second memo", users.TextBoxUsersMemo.Text)
+        ' Submitted with the password left empty, the user keeps the password.
+        users.TextBoxUsersMemo.Text = "third memo"
+        users.ButtonUsersSubmit.PerformClick()
+        Assert.Equal("third memo", Execute("uictest_admin", "select usermemo from userinfo where username = @p0", "uictest_admin"))
+        Assert.StartsWith("uictest_admin" & vbTab & "secondpw" & vbTab, FtpUserLine("uictest_admin", Function(l) l IsNot Nothing))
+        Using conn As New Npgsql.NpgsqlConnection("server=localhost;user id=uictest_admin;password=secondpw;database=uictest_admin")
+            conn.Open()
+        End Using
+
+        row = users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)().Single(Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
+        row.Cells("ColumnUsersSelect").Value = True
 
         users.ButtonUsersDelete.PerformClick()
         Assert.Null(Execute("postgres", "select username from userinfomain where username = @p0", "uictest_admin"))
+        Assert.Equal(0L, Execute("postgres", "select count(*) from pg_roles where rolname = @p0", "uictest_admin"))
+        Assert.Equal(0L, Execute("postgres", "select count(*) from pg_database where datname = @p0", "uictest_admin"))
         Assert.DoesNotContain(users.DataGridViewUsers.Rows.Cast(Of DataGridViewRow)(), Function(r) r.Cells("ColumnUsersUserName").Value = "uictest_admin")
         Assert.Null(FtpUserLine("uictest_admin", Function(l) l Is Nothing))
         users.Close()
+    End Sub
+
+    <Fact>
+    Public Sub AUserNameInUpperCaseMakesTheUserInLowerCase()
+        DropUser("uictest_upper")
+        Dim users = OpenUsersWindow()
+        SubmitUser(users, "UICTest_Upper", "upperpw", "upper memo")
+        Assert.Equal("upper memo", Execute("uictest_upper", "select usermemo from userinfo where username = @p0", "uictest_upper"))
+        Assert.Equal("uictest_upper", Execute("postgres", "select username from userinfomain where username = @p0", "uictest_upper"))
+        users.Close()
+        DropUser("uictest_upper")
     End Sub
 
 End Class
