@@ -27,8 +27,18 @@ Namespace Global.System.Management
         End Function
     End Class
 
+    ' Enumerated only, as the real collection: it has no indexer.
     Public Class ManagementObjectCollection
-        Inherits Collections.ObjectModel.Collection(Of ManagementObject)
+        Implements IEnumerable
+        Friend ReadOnly Items As New List(Of ManagementObject)
+
+        Friend Sub Add(ByVal adapter As ManagementObject)
+            Items.Add(adapter)
+        End Sub
+
+        Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
+            Return Items.GetEnumerator()
+        End Function
     End Class
 
     Public Class ManagementObject

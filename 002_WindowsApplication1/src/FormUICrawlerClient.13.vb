@@ -152,13 +152,13 @@ Partial Public Class FormUICrawlerClient
                                      Trim(Str(Math.Abs(Int(CheckBoxOtherRebootMachine_.Checked)))) & _
                                      "000000000"
             Dim createdAt As String
-            createdAt = "NOW()"
-            Dim updatedAt As String
-            If Trim(TextBoxMainUpdatedDate.Text) = "" Then
-                updatedAt = "NOW()"
+            If Trim(TextBoxMainCreatedDate.Text) = "" Then
+                createdAt = "NOW()"
             Else
-                updatedAt = "'" & Replace(TextBoxMainUpdatedDate.Text, "'", "''") & "'"
+                createdAt = "'" & Replace(TextBoxMainCreatedDate.Text, "'", "''") & "'"
             End If
+            Dim updatedAt As String
+            updatedAt = "NOW()"
             Dim sql As String
             sql = ""
             sql = sql & "insert into maindb values("
@@ -182,8 +182,8 @@ Partial Public Class FormUICrawlerClient
             sql = sql & " '" & TextUITabUseFlag2 & "',"
             sql = sql & " '" & TextUITabUseFlag3 & "',"
             sql = sql & " '" & TextUITabUseFlagOT & "',"
-            sql = sql & " " & createdAt & ","
             sql = sql & " " & updatedAt & ","
+            sql = sql & " " & createdAt & ","
             sql = sql & " 0,"
             sql = sql & " 0,"
             sql = sql & " 0,"

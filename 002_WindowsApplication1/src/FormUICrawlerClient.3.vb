@@ -327,7 +327,7 @@ Partial Public Class FormUICrawlerClient
                         ' A value may span several lines. Reading continues until the end marker
                         ' or the end of the file.
                         While fd2 <> "##ENDMAINDBCOLUMN##" And stream.Peek >= 0
-                            temptext = temptext + fd2 + Environment.NewLine
+                            temptext = temptext + Environment.NewLine + fd2
                             fd2 = stream.ReadLine
                         End While
                         execsql = ""
@@ -374,7 +374,7 @@ Partial Public Class FormUICrawlerClient
 
                         fd2 = stream.ReadLine
                         While fd2 <> "##ENDUSERDBCOLUMN##" And stream.Peek >= 0
-                            temptext = temptext + fd2 + Environment.NewLine
+                            temptext = temptext + Environment.NewLine + fd2
                             fd2 = stream.ReadLine
                         End While
                         execsql = ""

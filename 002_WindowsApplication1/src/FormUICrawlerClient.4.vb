@@ -347,6 +347,7 @@ Partial Public Class FormUICrawlerClient
         chkbox_select = True
 
         curtreenode = TreeViewSingleView.SelectedNode
+        If curtreenode Is Nothing Then Exit Sub
         getmardname = curtreenode.Name
 
         Dim exist_sql As String
@@ -423,6 +424,7 @@ Partial Public Class FormUICrawlerClient
         chkbox_select = True
 
         curtreenode = CurrentNode
+        If curtreenode Is Nothing Then Exit Sub
         getmardname = curtreenode.Name
 
         exist_sql = "select * from " & AppTableName & " where id = " & getmardname & " ;"
@@ -466,6 +468,7 @@ Partial Public Class FormUICrawlerClient
         Dim newuitext As String
 
         curtreenode = TreeViewSingleView.SelectedNode
+        If curtreenode Is Nothing Then Exit Sub
         getmardname = curtreenode.Name
 
         Dim exist_sql As String
@@ -529,6 +532,7 @@ Partial Public Class FormUICrawlerClient
         Dim curtreenode As TreeNode
 
         curtreenode = TreeViewSingleView.SelectedNode
+        If curtreenode Is Nothing Then Exit Sub
         getmardname = curtreenode.Name
         getoldnum = Int(NumericUpDownSingleViewEditID.Text)
         newuitext = SingleViewRichTextBoxText.Text

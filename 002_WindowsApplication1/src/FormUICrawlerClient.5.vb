@@ -124,6 +124,7 @@ Partial Public Class FormUICrawlerClient
 
     Private Sub SleepToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemSleep.Click
         Dim ptree_temp As TreeNode = TreeViewSingleView.SelectedNode
+        If ptree_temp Is Nothing Then Exit Sub
         Dim psql_parent_id As String
         psql_parent_id = ptree_temp.Name
         Dim sqlstr As String
@@ -192,6 +193,7 @@ Partial Public Class FormUICrawlerClient
         Dim filename As String = OpenFileDialogClickBmp.FileName
         Dim base64 As String = base64_encord(filename)
         Dim ptree_temp As TreeNode = TreeViewSingleView.SelectedNode
+        If ptree_temp Is Nothing Then Exit Sub
         Dim psql_parent_id As String
         psql_parent_id = ptree_temp.Name
         Dim sqlstr As String
@@ -255,6 +257,7 @@ Partial Public Class FormUICrawlerClient
 
     Private Sub ToolStripMenuItemWindowActivate_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemWindowActivate.Click
         Dim ptree_temp As TreeNode = TreeViewSingleView.SelectedNode
+        If ptree_temp Is Nothing Then Exit Sub
         Dim psql_parent_id As String
         psql_parent_id = ptree_temp.Name
         Dim sqlstr As String
@@ -333,6 +336,7 @@ Partial Public Class FormUICrawlerClient
         Dim filename As String = OpenFileDialogClickBmp.FileName
         Dim base64 As String = base64_encord(filename)
         Dim ptree_temp As TreeNode = TreeViewSingleView.SelectedNode
+        If ptree_temp Is Nothing Then Exit Sub
         Dim psql_parent_id As String
         psql_parent_id = ptree_temp.Name
         Dim sqlstr As String

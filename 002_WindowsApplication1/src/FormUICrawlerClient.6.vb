@@ -14,6 +14,7 @@ Partial Public Class FormUICrawlerClient
         ClickBMP_LINKNAME_base64 = OpenFileDialogClickBmp.FileName
         ClickBMP_LINKNAME_base64 = base64_encord(ClickBMP_LINKNAME_base64)
         Dim selectNode As TreeNode = TreeViewSingleView.SelectedNode
+        If selectNode Is Nothing Then Exit Sub
         Dim id_str, life_str, kindsid_str, kinds_str, uinum_str, uitext_str, checkstatus_str, childofid_str As String
         id_str = selectNode.Name
         Dim searchdb_str As String = "select id from " + AppTableName + " order by id desc;"
@@ -86,6 +87,7 @@ Partial Public Class FormUICrawlerClient
         Dim add_id_str As String
 
         Dim selectNode As TreeNode = TreeViewSingleView.SelectedNode
+        If selectNode Is Nothing Then Exit Sub
         Dim id_str, life_str, kindsid_str, kinds_str, uinum_str, uitext_str, checkstatus_str, childofid_str As String
         id_str = selectNode.Name
         Dim searchdb_str As String = "select id from " + AppTableName + " order by id desc;"
@@ -143,6 +145,7 @@ Partial Public Class FormUICrawlerClient
         Dim UIRFilePath_temp As String
         UIRFilePath_temp = SaveFileDialogExportUIR.FileName
         Dim selectNode As TreeNode = TreeViewSingleView.SelectedNode
+        If selectNode Is Nothing Then Exit Sub
         Dim id_str, life_str, kindsid_str, kinds_str, uinum_str, uitext_str, checkstatus_str, childofid_str As String
         id_str = selectNode.Name
         Dim id, life, kindsid, uinum, realtime As Integer
@@ -195,6 +198,9 @@ Partial Public Class FormUICrawlerClient
                     Call PSQLConnectExecute(Logininfo, Logininfo.UserId, searchdb_str)
                     PSQLResult.Read()
                     prv_uitext = PSQLResult.Item("uitext")
+                End If
+                If kindsid = &HF Or kindsid = &H10 Then
+                    base64_decord(clickbmpdata, ".\clickbmp_" + Trim(Str(id)) + ".bmp")
                 End If
                 Dim root_uitext As String = prv_uitext
 

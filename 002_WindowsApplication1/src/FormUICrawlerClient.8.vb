@@ -118,8 +118,9 @@ Partial Public Class FormUICrawlerClient
         Dim strLife As String
         Dim l_life As Integer
         Dim ptree_temp As TreeNode
-        ' CurrentNode must be set; a Nothing node fails on the next line.
+        ' Nothing is added while no node is selected.
         ptree_temp = CurrentNode
+        If ptree_temp Is Nothing Then Exit Sub
         Dim parent_id As String = ptree_temp.Name
         Dim sqlstr As String
         ' The new id is the highest existing id plus one, e.g. 41 gives 42. If the table has no

@@ -318,6 +318,7 @@ Partial Public Class FormUICrawlerClient
         Dim current_mainid As String
         SingleViewCurrentNodeName = "1"
         CurrentNode = TreeViewCombinationView.SelectedNode
+        If CurrentNode Is Nothing Then Exit Sub
         current_mainid = CurrentNode.Name
         sss = "select * from maindb where mainid = " + current_mainid + ";"
         If PSQLExistRecord(Logininfo, Logininfo.UserId, sss) Then
@@ -464,7 +465,7 @@ Partial Public Class FormUICrawlerClient
                 ' Str needs a numeric value and adds a leading space for positive numbers, which
                 ' Trim removes: 5 becomes " 5", then "5". Combination_ReloadTree clears all nodes
                 ' and rebuilds only from maindb rows.
-                Dim tn As TreeNode = targetNode.Nodes.Add(CSVstr, Trim(Str(DraggingNodeid)), 15, 15)
+                Dim tn As TreeNode = targetNode.Nodes.Add(CSVstr, Trim(Str(DraggingMainID)), 15, 15)
                 Call Tree_Color(tn, 15)
                 mainTreeView.SelectedNode = tn
             Else

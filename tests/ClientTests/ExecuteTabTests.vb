@@ -46,6 +46,8 @@ Public Class ExecuteTabTests
     <Fact>
     Public Sub AnEditedJobIsSubmittedAsUpdatedWithItsTreeNamed()
         Dim client = ExecuteTab()
+        Execute(User, "update maindb set createdate = '2026-01-01 10:00', accessdate = '2026-06-01 10:00' where mainid = 1")
+        client.ButtonExecuteReload.PerformClick()
         Press(client, "1", client.ButtonExecuteEdit)
         Assert.Equal("first memo", client.TextBoxMainMemo.Text)
         client.TextBoxMainAppName.Text = "editor"
@@ -53,6 +55,8 @@ Public Class ExecuteTabTests
         client.ButtonMainSubmit.PerformClick()
         Assert.Equal("editor edited memo 4", Execute(User, "select concat_ws(' ', mainappname, memo, statusid) from maindb where mainid = 1"))
         Assert.Equal("editor", Execute(User, "select uitext from u1 where id = 1"))
+        ' The job keeps the date it was made and is updated now.
+        Assert.Equal("2026-01-01 10:00:00 t", Execute(User, "select concat_ws(' ', createdate, accessdate > now() - interval '1 minute') from maindb where mainid = 1"))
         Assert.Equal("Updated", client.DataGridViewExecute.Rows(0).Cells("ColumnMainStatus").Value)
         client.Close()
     End Sub

@@ -80,6 +80,20 @@ Public Class SingleViewTests
     End Sub
 
     <Fact>
+    Public Sub WithNoNodeSelectedTheAddButtonsAndMenuItemsAddNothing()
+        Dim client = SingleView()
+        client.TreeViewSingleView.SelectedNode = Nothing
+        For Each add As Action In {Sub() client.ButtonSingleViewAddCheckBoxNode.PerformClick(), Sub() client.ButtonSingleViewAddEditNode.PerformClick(),
+                                   Sub() client.ButtonSingleViewUpdateEditNode.PerformClick(), Sub() client.ToolStripMenuItemSleep.PerformClick(),
+                                   Sub() client.ToolStripMenuItemWindowActivate.PerformClick(), Sub() client.ToolStripMenuItemKeybord.PerformClick(),
+                                   Sub() client.ShiftToolStripMenuItem.PerformClick(), Sub() client.ToolStripMenuItemCloseWindow.PerformClick()}
+            add()
+        Next
+        Assert.Equal(6L, Execute(User, "select count(*) from u1"))
+        client.Close()
+    End Sub
+
+    <Fact>
     Public Sub DeleteNodeTakesItsChildrenAndDeleteChildrenKeepsTheNode()
         Dim client = SingleView()
         ' Node 4 is left with one child, 6.
@@ -136,6 +150,13 @@ Public Class SingleViewTests
         Assert.Equal({"##STARTHEADER##", "/apps/notepad.txt", "1", "1", "111111111100000", "111000000000000", "Save As", "0", "##ENDHEADER##",
                       "##STARTBLOCK##", "Save", "BTN", "2", "1", "Untitled - Notepad", "4", "##ENDBLOCK##",
                       "##STARTBLOCK##", "Cancel", "BTN", "1", "1", "Save As", "6", "##ENDBLOCK##"}, File.ReadAllLines(uir))
+        ' A left click bitmap node exported brings its bitmap, as the nodes above it do.
+        Dim bmp = Path.Combine(Directory.GetCurrentDirectory(), "clickbmp_6.bmp")
+        File.Delete(bmp)
+        File.Delete(uir)
+        Execute(User, "update u1 set kindsid = 15, kinds = 'BMPL', clickbmpdata = @p0 where id = 6", Convert.ToBase64String({1, 2, 3}))
+        FileDialogOf(client.SaveFileDialogExportUIR, uir, Sub() client.ContextMenuStripSingleViewExporttoRunner.PerformClick())
+        Assert.Equal({1, 2, 3}, File.ReadAllBytes(bmp))
         client.Close()
     End Sub
 
