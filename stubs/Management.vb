@@ -6,6 +6,7 @@ Imports System.Net.NetworkInformation
 Namespace Global.System.Management
 
     Public Class ManagementObjectSearcher
+        Inherits ComponentModel.Component
         Public Sub New(ByVal queryString As String)
         End Sub
 
@@ -29,7 +30,7 @@ Namespace Global.System.Management
 
     ' Enumerated only, as the real collection: it has no indexer.
     Public Class ManagementObjectCollection
-        Implements IEnumerable
+        Implements IEnumerable, IDisposable
         Friend ReadOnly Items As New List(Of ManagementObject)
 
         Friend Sub Add(ByVal adapter As ManagementObject)
@@ -39,6 +40,10 @@ Namespace Global.System.Management
         Public Function GetEnumerator() As IEnumerator Implements IEnumerable.GetEnumerator
             Return Items.GetEnumerator()
         End Function
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            Items.Clear()
+        End Sub
     End Class
 
     Public Class ManagementObject

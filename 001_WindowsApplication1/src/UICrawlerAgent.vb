@@ -319,6 +319,8 @@ Public Class UICrawlerAgent
                     ipSubet_temp = ipsubnets(0)
 
                 End If
+                WinmgtsCol.Dispose()
+                WinmgtsClass.Dispose()
 
                 If (RadioButtonAddUsers.Checked = True) Then
                     adduser = "1"

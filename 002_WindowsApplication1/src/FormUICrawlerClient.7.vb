@@ -237,6 +237,7 @@ Partial Public Class FormUICrawlerClient
                 selected_mainapppath = G11n.PSQLResult("mainapppath")
                 selected_mainapppath = Trim(selected_mainapppath)
                 If selected_ftporlocal = "ftp" Then
+                    selected_total_path = selected_mainapppath.LastIndexOf("\"c)
                     selected_mainapppath = "ftp:" & Trim(selected_mainapppath.Substring(selected_total_path + 1, selected_mainapppath.Length - selected_total_path - 1))
                 End If
 
@@ -308,7 +309,7 @@ Partial Public Class FormUICrawlerClient
                 End If
 
                 If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, reload_cond) = True Then
-                    Cursor.Current = Cursors.Default
+                    Cursor.Current = Cursors.WaitCursor
                     TreeViewSingleView.Enabled = False
                     TreeViewSingleView.BeginUpdate()
                     TreeViewSingleView.Nodes.Clear()

@@ -88,7 +88,7 @@ Public Class G11n
     Public Shared Sub AddErrorLog(ByVal Errorlog_text As String)
         Try
             Dim Errorlog_text_temp = Date.Now.ToString("yyyyMMddHHmmss") + ": " + Errorlog_text
-            Dim myerrowORlog As StreamWriter = New StreamWriter(".\ErrorLog.txt", False, System.Text.Encoding.GetEncoding(65001))
+            Dim myerrowORlog As StreamWriter = New StreamWriter(".\ErrorLog.txt", True, System.Text.Encoding.GetEncoding(65001))
             myerrowORlog.WriteLine(Errorlog_text_temp)
             myerrowORlog.Close()
             myerrowORlog = Nothing
@@ -369,6 +369,7 @@ Public Class G11n
             Dim Registry_Key As RegistryKey
             Registry_Key = Registry.CurrentUser.OpenSubKey(Reg_Key_temp, True)
             Registry_Key.DeleteValue(Reg_Name_temp)
+            Registry_Key.Close()
             Reg_Delete = True
 
         Catch ex As Exception

@@ -107,6 +107,8 @@ Public Class UICrawlerClientLoginForm
                     Dim Subnet As String = SubnetMasks(0)
 
                 End If
+                Networkcollection.Dispose()
+                Networks.Dispose()
 
                 Me.Close()
 
