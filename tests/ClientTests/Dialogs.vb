@@ -1,9 +1,14 @@
+Imports System.IO
 Imports System.Reflection
 
 ' File dialogs answered as a user does it in Mono's dialog: the file name typed, then Open or Save.
 Module Dialogs
 
+    ' The dialog opens on a folder with no pictures: Mono's dialog draws their thumbnails on a thread
+    ' that can deadlock with the dialog's closing.
     Public Sub FileDialogOf(dialog As FileDialog, fileName As String, action As Action)
+        dialog.InitialDirectory = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "uicrawler-tests-dialog")).FullName
+        dialog.FileName = ""
         Dim answer As New Timer With {.Interval = 100}
         AddHandler answer.Tick,
             Sub()
