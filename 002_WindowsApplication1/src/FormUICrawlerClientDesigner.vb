@@ -1,4 +1,0 @@
-Partial Class FormUICrawlerClient
-    Inherits System.Windows.Forms.Form
-
-End Class
