@@ -197,7 +197,7 @@ Public Class UICrawlerAgent
 
     End Sub
 
-    Private Sub RadioButton1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonAddUsers.CheckedChanged
+    Private Sub RadioButtonAddUsers_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonAddUsers.CheckedChanged
 
         If RadioButtonAddUsers.Checked = True Then
             TextBoxUsername.Text = "postgres"
@@ -207,7 +207,7 @@ Public Class UICrawlerAgent
         End If
     End Sub
 
-    Private Sub RadioButton2_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonConnecttoServer.CheckedChanged
+    Private Sub RadioButtonConnecttoServer_CheckedChanged(sender As Object, e As EventArgs) Handles RadioButtonConnecttoServer.CheckedChanged
 
         If RadioButtonConnecttoServer.Checked = True Then
             DataStoreServerAddUser = 0
@@ -470,7 +470,7 @@ Public Class UICrawlerAgent
 
     End Sub
 
-    Private Sub LoginInfo_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
+    Private Sub UICrawlerAgent_Resize(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Resize
         If (Me.WindowState = FormWindowState.Minimized) Then
             Me.Hide()
         End If
@@ -1001,7 +1001,7 @@ Public Class UICrawlerAgent
 
     End Function
 
-    Private Sub LoginInfoToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemLoginInfo.Click
+    Private Sub ToolStripMenuItemLoginInfo_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemLoginInfo.Click
         Timer1.Stop()
         Me.Show()
         WindowState = FormWindowState.Normal
@@ -1042,12 +1042,12 @@ Public Class UICrawlerAgent
         Process.Start(testMessage)
     End Sub
 
-    Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemExit.Click
+    Private Sub ToolStripMenuItemExit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripMenuItemExit.Click
         Me.NotifyIcon1.Visible = False
         Application.Exit()
     End Sub
 
-    Private Sub Timer1_Tick1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         If (G11n.PSQLConnect(LoginInfo, LoginInfo.UserId)) Then
             Main2()
             MainLoop()

@@ -98,7 +98,7 @@ Public Class UICrawlerAgentUsers
         UserDBList()
     End Sub
 
-    Private Sub ButtonUserDelete_Click(sender As Object, e As EventArgs) Handles ButtonUsersDelete.Click
+    Private Sub ButtonUsersDelete_Click(sender As Object, e As EventArgs) Handles ButtonUsersDelete.Click
         Dim sqlcmd As String
         For i = 0 To DataGridViewUsers.Rows.Count - 1
             If DataGridViewUsers.Rows(i).Cells("ColumnUsersSelect").Value = True Then
@@ -125,7 +125,7 @@ Public Class UICrawlerAgentUsers
         Next
         UserDBList()
     End Sub
-    Private Sub ButtonExecuteEdit_Click(sender As Object, e As EventArgs) Handles ButtonUsersEdit.Click
+    Private Sub ButtonUsersEdit_Click(sender As Object, e As EventArgs) Handles ButtonUsersEdit.Click
         Dim sqlcmd As String
         For i = 0 To DataGridViewUsers.Rows.Count - 1
             If DataGridViewUsers.Rows(i).Cells("ColumnUsersSelect").Value = True Then
@@ -152,7 +152,7 @@ Public Class UICrawlerAgentUsers
         Next
     End Sub
 
-    Private Sub ButtonUserSubmit_Click(sender As Object, e As EventArgs) Handles ButtonUsersSubmit.Click
+    Private Sub ButtonUsersSubmit_Click(sender As Object, e As EventArgs) Handles ButtonUsersSubmit.Click
         'This is for use
         Dim tempsqlcmd As String
         Dim date_now As Date = Date.Now

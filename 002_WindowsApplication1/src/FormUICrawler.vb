@@ -251,7 +251,7 @@ Partial Public Class FormUICrawlerClient
     End Sub
 #End Region
 
-    Private Sub ButtonShowDialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFileUploadShowDialog.Click
+    Private Sub ButtonFileUploadShowDialog_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonFileUploadShowDialog.Click
         OpenFileDialogFTPUpload.ShowDialog()
     End Sub
 
@@ -259,7 +259,7 @@ Partial Public Class FormUICrawlerClient
         FileUpload_ShowFolder()
     End Sub
 
-    Private Sub OpenFileDialog1_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialogFTPUpload.FileOk
+    Private Sub OpenFileDialogFTPUpload_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialogFTPUpload.FileOk
         TextBoxUploadFilePath.Text = OpenFileDialogFTPUpload.FileName
     End Sub
 
@@ -317,7 +317,7 @@ Partial Public Class FormUICrawlerClient
 
 #Region "リスト選択時にファイルアップロード一覧を更新"
 
-    Private Sub DataGridView2_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewFileUpload.SelectionChanged
+    Private Sub DataGridViewFileUpload_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridViewFileUpload.SelectionChanged
 
         If DataGridViewFileUpload.SelectedRows.Count > 0 Then
             Dim selectedname As String = DataGridViewFileUpload.Item(1, DataGridViewFileUpload.SelectedRows(0).Index).Value

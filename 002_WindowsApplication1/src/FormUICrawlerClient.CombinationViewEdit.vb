@@ -4,7 +4,7 @@ Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
 
-    Private Sub TreeView1_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
+    Private Sub TreeViewSingleView_DragOver(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs)
         If e.Data.GetDataPresent(GetType(TreeNode)) Then
             ' KeyState bit 8 is the Ctrl key. Holding Ctrl gives a copy when the source allows it;
             ' otherwise a move is offered if allowed.
@@ -74,27 +74,27 @@ Partial Public Class FormUICrawlerClient
 
     End Sub
 
-    Private Sub Combination_ButtonExpand_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewExpand.Click
+    Private Sub ButtonCombinationViewExpand_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewExpand.Click
         Combination_Expand_Click()
     End Sub
 
-    Private Sub Combination_ButtonCollapse_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewCollapse.Click
+    Private Sub ButtonCombinationViewCollapse_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewCollapse.Click
         Combination_Collapse_Click()
     End Sub
 
-    Private Sub Combination_ButtonExpandAll_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewExpandAll.Click
+    Private Sub ButtonCombinationViewExpandAll_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewExpandAll.Click
         Combination_ExpandAll_Click()
     End Sub
 
-    Private Sub Combination_ButtonCollapseAll_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewCollapseAll.Click
+    Private Sub ButtonCombinationViewCollapseAll_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewCollapseAll.Click
         Combination_CollapseAll_Click()
     End Sub
 
-    Private Sub Combination_ButtonDeleteNode_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewDeleteNode.Click
+    Private Sub ButtonCombinationViewDeleteNode_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewDeleteNode.Click
         Combination_DeleteNode_Click()
     End Sub
 
-    Private Sub Combination_ButtonDeleteChildren_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewDeleteChildren.Click
+    Private Sub ButtonCombinationViewDeleteChildren_Click(sender As Object, e As EventArgs) Handles ButtonCombinationViewDeleteChildren.Click
         Combination_Delete_Children(CurrentNode)
     End Sub
 
@@ -106,7 +106,7 @@ Partial Public Class FormUICrawlerClient
         StripCombinationViewPaste()
     End Sub
 
-    Private Sub Combination_ButtonAddEditNode_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonAddEditNode.Click
+    Private Sub CombinationViewButtonAddEditNode_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonAddEditNode.Click
 
         Dim max_mainid As Integer
         Dim new_id As String
@@ -179,11 +179,11 @@ Partial Public Class FormUICrawlerClient
         End If
     End Sub
 
-    Private Sub Combination_ButtonReloadTree_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonReloadTree.Click
+    Private Sub CombinationViewButtonReloadTree_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonReloadTree.Click
         Combination_ReloadTree()
     End Sub
 
-    Private Sub Combination_ButtonExecuteTree_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonExecuteTree.Click
+    Private Sub CombinationViewButtonExecuteTree_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonExecuteTree.Click
         ' Nothing in this method turns the button back on.
         CombinationViewButtonExecuteTree.Enabled = False
         TimerExecute.Enabled = True
@@ -193,7 +193,7 @@ Partial Public Class FormUICrawlerClient
         Combination_ButtonExecuteTree_Click()
     End Sub
 
-    Private Sub ButtonCombinationViewUpdateMemo_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonUpdateMemo.Click
+    Private Sub CombinationViewButtonUpdateMemo_Click(sender As Object, e As EventArgs) Handles CombinationViewButtonUpdateMemo.Click
         Dim strUITEXT As String
         Dim strEditedUITEXT As String
 
@@ -552,7 +552,7 @@ Partial Public Class FormUICrawlerClient
         End If
     End Sub
 
-    Private Sub CombinationViewComboBoxApplicationName_SelectedValueChanged(sender As Object, e As EventArgs) Handles ComboBoxCombinationViewApplicationName.SelectedValueChanged
+    Private Sub ComboBoxCombinationViewApplicationName_SelectedValueChanged(sender As Object, e As EventArgs) Handles ComboBoxCombinationViewApplicationName.SelectedValueChanged
         ' Items read "mainid:name"; the text before the first colon is the id, e.g. "12:App" gives
         ' "12". An item without a colon makes Substring throw.
         Dim s As String = ComboBoxCombinationViewApplicationName.SelectedItem.ToString()
@@ -561,7 +561,7 @@ Partial Public Class FormUICrawlerClient
         Combination_ReloadTree()
     End Sub
 
-    Private Sub Combination_TreeViewCombinationView_AfterCheck1(sender As Object, e As TreeViewEventArgs) Handles TreeViewCombinationView.AfterCheck
+    Private Sub TreeViewCombinationView_AfterCheck(sender As Object, e As TreeViewEventArgs) Handles TreeViewCombinationView.AfterCheck
         ' While the tree is being reloaded, check changes are not written back to the database.
         If Reloading Then
             Exit Sub

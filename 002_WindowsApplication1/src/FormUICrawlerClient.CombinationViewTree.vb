@@ -3,7 +3,7 @@ Imports Npgsql
 Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
-    Private Sub Combination_TreeViewCombinationView_AfterSelect_1(sender As Object, e As TreeViewEventArgs) Handles TreeViewCombinationView.AfterSelect
+    Private Sub TreeViewCombinationView_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeViewCombinationView.AfterSelect
         Dim waitexecute As String
         Dim i As Integer
         Dim current_mainid As String
@@ -368,7 +368,7 @@ Partial Public Class FormUICrawlerClient
     ''' Selecting the node raises AfterSelect, which clears this list box. If the selected item
     ''' matches no node, only the focus changes.
     ''' </summary>
-    Private Sub Combination_ListBoxSameID_SelectedValueChanged(sender As Object, e As EventArgs) Handles CombinationViewListBoxSameID.SelectedValueChanged
+    Private Sub CombinationViewListBoxSameID_SelectedValueChanged(sender As Object, e As EventArgs) Handles CombinationViewListBoxSameID.SelectedValueChanged
         Dim nd As TreeNode
         For Each nd In GetAllNodes(Me.TreeViewCombinationView.Nodes)
             If nd.Name = Me.CombinationViewListBoxSameID.SelectedItem Then

@@ -400,11 +400,11 @@ Partial Public Class FormUICrawlerClient
 
     End Sub
 
-    Private Sub OpenFileDialog2_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialogExecuteFile.FileOk
+    Private Sub OpenFileDialogExecuteFile_FileOk(ByVal sender As System.Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles OpenFileDialogExecuteFile.FileOk
         TextBoxMainAppPath.Text = OpenFileDialogExecuteFile.FileName
     End Sub
 
-    Private Sub CheckBoxAutoReload_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxExecuteAutoReload.CheckedChanged
+    Private Sub CheckBoxExecuteAutoReload_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxExecuteAutoReload.CheckedChanged
         ' Changes made while TabPageExecute_flag is False have no effect, so the timer is not
         ' touched.
         If TabPageExecute_flag = False Then
@@ -413,7 +413,7 @@ Partial Public Class FormUICrawlerClient
         CheckBoxAutoReload_Controle()
     End Sub
 
-    Private Sub CheckBoxExecuteDisplayAll_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxExecuteDisplayChildren.CheckedChanged
+    Private Sub CheckBoxExecuteDisplayChildren_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBoxExecuteDisplayChildren.CheckedChanged
         ' Changes made while TabPageExecute_flag is False do not trigger a reload.
         If TabPageExecute_flag = False Then
             Exit Sub
@@ -460,7 +460,7 @@ Partial Public Class FormUICrawlerClient
     ''' timer tick runs while rows are being ticked. The Clear and Hide actions turn it back on
     ''' through CheckBoxAutoReload_Controle.
     ''' </summary>
-    Private Sub DataGridView1_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewExecute.CellContentClick
+    Private Sub DataGridViewExecute_CellContentClick(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DataGridViewCellEventArgs) Handles DataGridViewExecute.CellContentClick
         TimerExecute.Enabled = False
     End Sub
 
@@ -469,7 +469,7 @@ Partial Public Class FormUICrawlerClient
     ''' status cell. The selection colours match the normal colours, so a selected row still shows
     ''' its status colour.
     ''' </summary>
-    Private Sub DataGridView1_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridViewExecute.CellFormatting
+    Private Sub DataGridViewExecute_CellFormatting(ByVal sender As Object, ByVal e As System.Windows.Forms.DataGridViewCellFormattingEventArgs) Handles DataGridViewExecute.CellFormatting
 
         Dim r_tx As String
         ' RowIndex -1 is the header row, which is left unstyled.
@@ -570,7 +570,7 @@ Partial Public Class FormUICrawlerClient
     ''' Entering the machine list tab stops the execute auto-reload timer before the machine list
     ''' and the FTP folder are loaded.
     ''' </summary>
-    Private Sub TabPageFileUpload_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageMachineList.Enter
+    Private Sub TabPageMachineList_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageMachineList.Enter
         TimerExecute.Enabled = False
         MachineDBList()
         FTPMachineName = FTPMachineName

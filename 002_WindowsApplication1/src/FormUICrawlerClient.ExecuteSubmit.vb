@@ -6,7 +6,7 @@ Imports System.Management
 Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
-    Private Sub ButtonExecuteSubmit_Click(sender As System.Object, e As System.EventArgs) Handles ButtonMainSubmit.Click
+    Private Sub ButtonMainSubmit_Click(sender As System.Object, e As System.EventArgs) Handles ButtonMainSubmit.Click
         Dim flgAppCheck As Boolean
 
         flgAppCheck = True

@@ -4,7 +4,7 @@ Imports System.IO
 Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
-    Private Sub Form1_Load(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub FormUICrawlerClient_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
         Dim userregist As String = G11n.Reg_Read("Software\UIC\Regist", "0")
         Dim temppassword As String, temphostname As String, tempserveraddress As String, tempserverport As String
@@ -101,7 +101,7 @@ Partial Public Class FormUICrawlerClient
 
     End Sub
 
-    Private Sub LoginTimer_Tick(sender As Object, e As EventArgs) Handles TimerLogin.Tick
+    Private Sub TimerLogin_Tick(sender As Object, e As EventArgs) Handles TimerLogin.Tick
 
         ' The timer is stopped first, so the focus call runs once for each start.
         TimerLogin.Stop()
@@ -109,7 +109,7 @@ Partial Public Class FormUICrawlerClient
 
     End Sub
 
-    Private Sub FormUICrawler_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+    Private Sub FormUICrawlerClient_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
 
         ' This clears the saved login for every instance, because all instances share this
         ' registry key.
@@ -135,7 +135,7 @@ Partial Public Class FormUICrawlerClient
     ''' group boxes sit at x 857. At a height of 1000, the execute grid is 325 high and its group
     ''' box sits at y 351.
     ''' </summary>
-    Private Sub FormUICrawler_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
+    Private Sub FormUICrawlerClient_SizeChanged(sender As Object, e As EventArgs) Handles Me.SizeChanged
 
         Dim _Height As Integer = 863
         Dim _Width As Integer = 1141
@@ -188,7 +188,7 @@ Partial Public Class FormUICrawlerClient
         End If
 
     End Sub
-    Private Sub FormUICrawler_Resize(sender As Object, e As EventArgs) Handles Me.Resize
+    Private Sub FormUICrawlerClient_Resize(sender As Object, e As EventArgs) Handles Me.Resize
 
         Select Case WindowState
             ' Minimizing hides the form, so no taskbar button remains.
@@ -402,7 +402,7 @@ Partial Public Class FormUICrawlerClient
 
     End Sub
 
-    Private Sub SaveToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemExport.Click
+    Private Sub ToolStripMenuItemExport_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemExport.Click
 
         SaveFileDialogExport.ShowDialog()
 

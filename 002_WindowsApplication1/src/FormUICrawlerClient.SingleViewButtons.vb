@@ -36,7 +36,7 @@ Partial Public Class FormUICrawlerClient
         End Select
     End Sub
 
-    Private Sub CollapseAllToolStripMenuItem1_Click(sender As Object, e As EventArgs) Handles CollapseAllToolStripMenuItem.Click
+    Private Sub CollapseAllToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CollapseAllToolStripMenuItem.Click
         Dim Functionality As String
         Functionality = TabControlUICrawler.SelectedTab.Name
         Select Case Functionality
@@ -271,7 +271,7 @@ Partial Public Class FormUICrawlerClient
 #Region "Single View"
 
 
-    Private Sub TabPageView_Enter(sender As Object, e As EventArgs) Handles TabPageSingleView.Enter
+    Private Sub TabPageSingleView_Enter(sender As Object, e As EventArgs) Handles TabPageSingleView.Enter
         If TabPageSingleView_flag = True Then Exit Sub
         TabPageSingleView_flag = True
         SettingAutoTabIndex(Nothing)
@@ -290,33 +290,33 @@ Partial Public Class FormUICrawlerClient
         CheckBoxSingleViewRealtime.Checked = False
     End Sub
 
-    Private Sub TabPageView_Leave(sender As Object, e As EventArgs) Handles TabPageSingleView.Leave
+    Private Sub TabPageSingleView_Leave(sender As Object, e As EventArgs) Handles TabPageSingleView.Leave
         TabPageSingleView_flag = False
     End Sub
 
-    Private Sub ButtonExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewExpand.Click
+    Private Sub ButtonSingleViewExpand_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewExpand.Click
         Expand_Click()
     End Sub
 
-    Private Sub ButtonCollapse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewCollapse.Click
+    Private Sub ButtonSingleViewCollapse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewCollapse.Click
         Collapse_Click()
     End Sub
 
-    Private Sub ButtonExpandAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewExpandAll.Click
+    Private Sub ButtonSingleViewExpandAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewExpandAll.Click
         ExpandAll_Click()
     End Sub
 
-    Private Sub ButtonCollapseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewCollapseAll.Click
+    Private Sub ButtonSingleViewCollapseAll_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewCollapseAll.Click
         CollapseAll_Click()
     End Sub
 
-    Private Sub ButtonDeleteNode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewDeleteNode.Click
+    Private Sub ButtonSingleViewDeleteNode_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewDeleteNode.Click
 
         ButtonDeleteNode()
 
     End Sub
 
-    Private Sub ButtonDeleteChildren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewDeleteChildren.Click
+    Private Sub ButtonSingleViewDeleteChildren_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButtonSingleViewDeleteChildren.Click
         Delete_Children(CurrentNode)
     End Sub
 
@@ -449,7 +449,7 @@ Partial Public Class FormUICrawlerClient
 
     End Sub
 
-    Private Sub ButtonAddEditNode_Click(sender As Object, e As EventArgs) Handles ButtonSingleViewAddEditNode.Click
+    Private Sub ButtonSingleViewAddEditNode_Click(sender As Object, e As EventArgs) Handles ButtonSingleViewAddEditNode.Click
 
         Dim getmainnum As Integer
         Dim getmardpos As String
@@ -556,11 +556,11 @@ Partial Public Class FormUICrawlerClient
     End Sub
 
 
-    Private Sub ButtonReloadTree_Click(sender As Object, e As EventArgs) Handles SingleViewButtonReloadTree.Click
+    Private Sub SingleViewButtonReloadTree_Click(sender As Object, e As EventArgs) Handles SingleViewButtonReloadTree.Click
         ReloadTree()
     End Sub
 
-    Private Sub ButtonExecuteTree_Click(sender As Object, e As EventArgs) Handles SingleViewButtonExecuteTree.Click
+    Private Sub SingleViewButtonExecuteTree_Click(sender As Object, e As EventArgs) Handles SingleViewButtonExecuteTree.Click
         SingleViewButtonExecuteTree.Enabled = False
         TimerExecute.Enabled = True
         If CheckBoxSingleViewMinimized.Checked Then Me.WindowState = FormWindowState.Minimized

@@ -122,7 +122,7 @@ Partial Public Class FormUICrawlerClient
         End If
     End Sub
 
-    Private Sub SleepToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemSleep.Click
+    Private Sub ToolStripMenuItemSleep_Click(sender As Object, e As EventArgs) Handles ToolStripMenuItemSleep.Click
         Dim ptree_temp As TreeNode = TreeViewSingleView.SelectedNode
         If ptree_temp Is Nothing Then Exit Sub
         Dim psql_parent_id As String

@@ -3,7 +3,7 @@ Imports Npgsql
 Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
-    Private Sub TreeView1_AfterCheck1(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewSingleView.AfterCheck
+    Private Sub TreeViewSingleView_AfterCheck(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewSingleView.AfterCheck
         Dim sql_text As String
         Dim tree_node As TreeNode
         If Reloading = False Then
@@ -48,7 +48,7 @@ Partial Public Class FormUICrawlerClient
         End If
     End Sub
 
-    Private Sub TreeView1_AfterSelect_1(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewSingleView.AfterSelect
+    Private Sub TreeViewSingleView_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeViewSingleView.AfterSelect
         Dim selected_appid, selected_appmainid, selected_md5, selected_clickbmpdata As String
         Dim selected_jpgdata As String
         Dim selected_uitext As String
@@ -376,10 +376,10 @@ Partial Public Class FormUICrawlerClient
                     End While
 
                     TreeViewSingleView.AllowDrop = True
-                    RemoveHandler TreeViewSingleView.ItemDrag, AddressOf TreeView1_ItemDrag
-                    RemoveHandler TreeViewSingleView.DragOver, AddressOf TreeView1_DragOver
-                    AddHandler TreeViewSingleView.ItemDrag, AddressOf TreeView1_ItemDrag
-                    AddHandler TreeViewSingleView.DragOver, AddressOf TreeView1_DragOver
+                    RemoveHandler TreeViewSingleView.ItemDrag, AddressOf TreeViewSingleView_ItemDrag
+                    RemoveHandler TreeViewSingleView.DragOver, AddressOf TreeViewSingleView_DragOver
+                    AddHandler TreeViewSingleView.ItemDrag, AddressOf TreeViewSingleView_ItemDrag
+                    AddHandler TreeViewSingleView.DragOver, AddressOf TreeViewSingleView_DragOver
                     TreeViewSingleView.EndUpdate()
                     TreeViewSingleView.Enabled = True
                     Cursor.Current = Cursors.Default
@@ -433,7 +433,7 @@ Partial Public Class FormUICrawlerClient
                 tree_temp.ForeColor = Color.Black
         End Select
     End Sub
-    Private Sub ListBoxSameID_SelectedValueChanged(sender As System.Object, e As System.EventArgs) Handles SingleViewListBoxSameID.SelectedValueChanged
+    Private Sub SingleViewListBoxSameID_SelectedValueChanged(sender As System.Object, e As System.EventArgs) Handles SingleViewListBoxSameID.SelectedValueChanged
         ' ListBoxの選択が変わったとき
         Dim tree_node As TreeNode
         ' TreeView内の全てのTreeNodeを順にみて、
@@ -451,7 +451,7 @@ Partial Public Class FormUICrawlerClient
         TreeViewSingleView.Focus()
     End Sub
 
-    Private Sub TreeView1_ItemDrag(ByVal sender As Object, _
+    Private Sub TreeViewSingleView_ItemDrag(ByVal sender As Object, _
                                     ByVal e As System.Windows.Forms.ItemDragEventArgs)
         Dim treeView As TreeView = CType(sender, TreeView)
         treeView.SelectedNode = CType(e.Item, TreeNode)
