@@ -98,8 +98,8 @@ Public Class UICrawlerAgent
 
     Private Sub UICrawlerAgent_FormClosed(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosedEventArgs) Handles Me.FormClosed
 
-        If G11n.PSQL IsNot Nothing Then
-            G11n.PSQL.Close()
+        If UICrawlerCommon.PSQL IsNot Nothing Then
+            UICrawlerCommon.PSQL.Close()
         End If
 
     End Sub
@@ -110,7 +110,7 @@ Public Class UICrawlerAgent
 
         System.IO.File.Delete(".\UICAgentLog.txt")
 
-        G11n.AddErrorLog("Start UICrawlerAgent")
+        UICrawlerCommon.AddErrorLog("Start UICrawlerAgent")
 
         Me.Hide()
 
@@ -145,7 +145,7 @@ Public Class UICrawlerAgent
             MachineIPCol = System.Net.Dns.GetHostEntry(MachineNameCol).AddressList(0).ToString
         End If
 
-        SFTPServerBin_Path = G11n.Reg_Read("SOFTWARE\SUZUKI SOFTWARE\S/FTP Server", "Path")
+        SFTPServerBin_Path = UICrawlerCommon.Reg_Read("SOFTWARE\SUZUKI SOFTWARE\S/FTP Server", "Path")
 
         If (SFTPServerBin_Path Is Nothing) Then
             If (OS_type) Then
@@ -347,7 +347,7 @@ Public Class UICrawlerAgent
 
                 LoginInfo.UserPassword = LoginInfo.UserLawPassword
                 LoginInfo_LS = LoginInfo
-                G11n.PostgreSQLPath_root = postgrelocalpassword
+                UICrawlerCommon.PostgreSQLPath_root = postgrelocalpassword
                 DataStoreServerAddUser = adduser
 
                 uicshare_path = TextBoxUICSharePath.Text
@@ -366,7 +366,7 @@ Public Class UICrawlerAgent
 
                 testfile = usershortcutname & "ftcadd.exe" & """" & " -u " & LoginInfo.UserId & " -p " & LoginInfo.UserLawPassword & " -d " & """" & taskpath_root & """"
 
-                G11n.Doscmd_execute(testfile)
+                UICrawlerCommon.Doscmd_execute(testfile)
 
                 REM ==============================================
                 REM Simple FTP Server Modify user settings
@@ -374,16 +374,16 @@ Public Class UICrawlerAgent
                 REM ==============================================
                 testfile = usershortcutname & "ftcmod.exe" & """" & " -u " & LoginInfo.UserId & " -p " & LoginInfo.UserLawPassword & " -d " & """" & taskpath_root & """"
 
-                G11n.Doscmd_execute(testfile)
+                UICrawlerCommon.Doscmd_execute(testfile)
 
                 If Me.CheckBoxButtonAddFTPNetShare.Checked = True Then
                     testfile = ""
                     testfile = testfile & "net share uicshare=""" & taskpath_root & """"
-                    G11n.Doscmd_execute(testfile)
+                    UICrawlerCommon.Doscmd_execute(testfile)
                 Else
                     testfile = ""
                     testfile = testfile & "net share uicshare /delete"
-                    G11n.Doscmd_execute(testfile)
+                    UICrawlerCommon.Doscmd_execute(testfile)
                 End If
 
                 DeskTopPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
@@ -401,24 +401,24 @@ Public Class UICrawlerAgent
                     .save()
                 End With
 
-                password_temp_e = G11n.EncryptString(LoginInfo.UserLawPassword, public_key)
-                G11n.Reg_Write("Software\UICA\Save", "0", "Save")
-                G11n.Reg_Write("Software\UICA\Save", "4", servername)
-                G11n.Reg_Write("Software\UICA\Save", "5", serverport)
-                G11n.Reg_Write("Software\UICA\Save", "6", username)
-                G11n.Reg_Write("Software\UICA\Save", "7", password_temp_e)
-                G11n.Reg_Write("Software\UICA\Save", "8", uicshare_path)
-                G11n.Reg_Write("Software\UICA\Save", "9", uicshare_path_issharedtemp)
-                G11n.Reg_Write("Software\UICA\Save", "11", postgrelocalpassword)
-                G11n.Reg_Write("Software\UICA\Save", "12", adduser)
+                password_temp_e = UICrawlerCommon.EncryptString(LoginInfo.UserLawPassword, public_key)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "0", "Save")
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "4", servername)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "5", serverport)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "6", username)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "7", password_temp_e)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "8", uicshare_path)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "9", uicshare_path_issharedtemp)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "11", postgrelocalpassword)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "12", adduser)
 
                 If (adduser = 1) Then
-                    G11n.LoginInfo_PSQLROOT.ServerAddress = servername
-                    G11n.LoginInfo_PSQLROOT.ServerPort = serverport
-                    G11n.LoginInfo_PSQLROOT.UserId = "postgres"
-                    G11n.LoginInfo_PSQLROOT.UserLawPassword = password_lw
-                    G11n.LoginInfo_PSQLROOT.UserPassword = password_lw
-                    If (G11n.PSQLConnect(G11n.LoginInfo_PSQLROOT, G11n.LoginInfo_PSQLROOT.UserId)) Then
+                    UICrawlerCommon.LoginInfo_PSQLROOT.ServerAddress = servername
+                    UICrawlerCommon.LoginInfo_PSQLROOT.ServerPort = serverport
+                    UICrawlerCommon.LoginInfo_PSQLROOT.UserId = "postgres"
+                    UICrawlerCommon.LoginInfo_PSQLROOT.UserLawPassword = password_lw
+                    UICrawlerCommon.LoginInfo_PSQLROOT.UserPassword = password_lw
+                    If (UICrawlerCommon.PSQLConnect(UICrawlerCommon.LoginInfo_PSQLROOT, UICrawlerCommon.LoginInfo_PSQLROOT.UserId)) Then
 
                         Dim pgpassfile As System.IO.StreamWriter
                         Dim pgpassfilepath As String
@@ -432,7 +432,7 @@ Public Class UICrawlerAgent
 
                         pgpassfile = New System.IO.StreamWriter(pgpassfilepath, False, System.Text.Encoding.GetEncoding(932))
 
-                        line = servername & ":" & serverport & ":*:" & G11n.LoginInfo_PSQLROOT.UserId & ":" & G11n.LoginInfo_PSQLROOT.UserPassword
+                        line = servername & ":" & serverport & ":*:" & UICrawlerCommon.LoginInfo_PSQLROOT.UserId & ":" & UICrawlerCommon.LoginInfo_PSQLROOT.UserPassword
 
                         pgpassfile.WriteLine(line)
                         pgpassfile.Close()
@@ -446,7 +446,7 @@ Public Class UICrawlerAgent
                 Else
                     '<-- 5.Try Connect Databases
                     sqlstr_temp = "SELECT * FROM userinfo WHERE username = '" & Replace(LoginInfo.UserId, "'", "''") & "';"
-                    If (G11n.PSQLExistRecord(LoginInfo, LoginInfo.UserId, sqlstr_temp)) Then
+                    If (UICrawlerCommon.PSQLExistRecord(LoginInfo, LoginInfo.UserId, sqlstr_temp)) Then
                         Timer1.Start()
                         Me.Hide()
                     Else
@@ -458,7 +458,7 @@ Public Class UICrawlerAgent
             End If
 
         Catch ex As Exception
-            G11n.AddErrorLog("Sub OK_Click")
+            UICrawlerCommon.AddErrorLog("Sub OK_Click")
         End Try
 
     End Sub
@@ -514,18 +514,18 @@ Public Class UICrawlerAgent
         End If
 
         sqlstr_temp = "select * from providedmachine;"
-        If (G11n.PSQLExistTable(LoginInfo, LoginInfo.UserId, sqlstr_temp)) Then
+        If (UICrawlerCommon.PSQLExistTable(LoginInfo, LoginInfo.UserId, sqlstr_temp)) Then
 
             sqlstr_temp = "select * from providedmachine;"
 
-            If (G11n.PSQLExistRecord(LoginInfo, LoginInfo.UserId, sqlstr_temp)) Then
+            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, LoginInfo.UserId, sqlstr_temp)) Then
                 sqlstr_temp = ""
                 sqlstr_temp = sqlstr_temp + "insert into providedmachine values('" + MachineName + "', '" + Replace(LoginInfo.UserId, "'", "''") + "', 0, '" + MachineIP + "', '" + strOS + "', '', NOW(), NOW());"
             Else
                 sqlstr_temp = ""
                 sqlstr_temp = sqlstr_temp + "insert into providedmachine values('" + MachineName + "', '" + Replace(LoginInfo.UserId, "'", "''") + "', 1, '" + MachineIP + "', '" + strOS + "', '', NOW(), NOW());"
             End If
-            G11n.PSQLConnectExecute(LoginInfo, LoginInfo.UserId, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, LoginInfo.UserId, sqlstr_temp)
 
         End If
 
@@ -572,24 +572,24 @@ Public Class UICrawlerAgent
 
             user_name_current = username
 
-            If (G11n.PSQLConnect(LoginInfo, user_name_current)) Then
+            If (UICrawlerCommon.PSQLConnect(LoginInfo, user_name_current)) Then
 
                 taskpath = taskpath_root & "\" & user_name_current & "\" & MachineName
 
                 sqlstr_temp = "select * from maindb order by mainid desc;"
-                If (G11n.PSQLExistTable(LoginInfo, user_name_current, sqlstr_temp)) Then
+                If (UICrawlerCommon.PSQLExistTable(LoginInfo, user_name_current, sqlstr_temp)) Then
 
                     'Max mainid check
-                    G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                    UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
-                    If (G11n.PSQLResult.Read()) Then
-                        mainid_temp_max = Int(G11n.PSQLResult.Item("mainid"))
+                    If (UICrawlerCommon.PSQLResult.Read()) Then
+                        mainid_temp_max = Int(UICrawlerCommon.PSQLResult.Item("mainid"))
                         newid_temp = mainid_temp_max + 1
                     Else
                         newid_temp = 1
                     End If
 
-                    ipFilePath = G11n.GetFiles_Directory(taskpath)
+                    ipFilePath = UICrawlerCommon.GetFiles_Directory(taskpath)
 
                     If Not (ipFilePath Is Nothing) Then
                         For Each Deletefilepath As String In ipFilePath
@@ -598,11 +598,11 @@ Public Class UICrawlerAgent
                             mainapppath_temp = apppath.Replace("'", "''")
                             mainapppath_temp = Trim(mainapppath_temp)
                             sqlstr_temp = "select * from maindb where mainappname = '" & Replace(appname, "'", "''") & "' and machinename = '" & MachineName & "';"
-                            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp) = False) Then
+                            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp) = False) Then
 
                                 'SET TASK DB
                                 sqlstr_temp = "insert into maindb values(" & Str(newid_temp) & ", 0, 0, '" & Replace(appname, "'", "''") & "', 'Auto Created', '" & MachineName & "', '" & user_name_current & "', 0, 'ftp', '" & mainapppath_temp & "', 1, 1, 1, 1, 0, 0, '111111111100000', '111111100100000', '101100110000000', '111000000000000', NOW(), NOW(), 0, 0, 0, 0, 0);"
-                                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                                 newid_temp = newid_temp + 1
 
@@ -620,22 +620,22 @@ Public Class UICrawlerAgent
 
             'Prepare  Provider Apps
             sqlstr_temp = "select * from maindb;"
-            If (G11n.PSQLExistTable(LoginInfo, user_name_current, sqlstr_temp)) Then
+            If (UICrawlerCommon.PSQLExistTable(LoginInfo, user_name_current, sqlstr_temp)) Then
 
                 'Stop All SecondProv
                 sqlstr_temp = "select * from maindb where statusid = 5;"
-                If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                    G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                    G11n.PSQLResult.Read()
-                    mainid_temp = G11n.PSQLResult.Item("mainid")
+                If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                    UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                    UICrawlerCommon.PSQLResult.Read()
+                    mainid_temp = UICrawlerCommon.PSQLResult.Item("mainid")
                     mainid = mainid_temp
                     appnameid = "u" & mainid
 
                     sqlstr_temp = "drop table " & appnameid & ";"
-                    G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                    UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                     sqlstr_temp = "update maindb set statusid = 0 where mainid = " & mainid_temp & ";"
-                    G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                    UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                     MainStatus = 0
                     Exit Sub
@@ -643,54 +643,54 @@ Public Class UICrawlerAgent
 
                     'Prepare All Combi Apps
                     sqlstr_temp = "update maindb set statusid = 2 where statusid = 1 and ftporlocal = 'combi' and prvid = 0;"
-                    G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                    UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                     sqlstr_temp = "select * from maindb where statusid = 2 and ftporlocal = 'combi' and prvid = 0;"
-                    If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                        G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                        G11n.PSQLResult.Read()
-                        mainid_temp = G11n.PSQLResult.Item("mainid")
+                    If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                        UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                        UICrawlerCommon.PSQLResult.Read()
+                        mainid_temp = UICrawlerCommon.PSQLResult.Item("mainid")
 
                         sqlstr_temp = "select * from maindb where (statusid = 1 or statusid = 2) and rootid = " & mainid_temp & ";"
-                        If Not (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                        If Not (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
 
                             'Prepare All Combi Apps
                             sqlstr_temp = "update maindb set statusid = 3 where mainid = " & mainid_temp & ";"
-                            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
                         End If
 
                     End If
 
                     'Prepare Provider Apps
                     sqlstr_temp = "select * from maindb where statusid = 1 and machinename = '" & MachineName & "' order by mainid;"
-                    If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                    If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
 
                         steplimit_temp = 0
 
-                        G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                        UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
-                        G11n.PSQLResult.Read()
-                        mainid_temp = G11n.PSQLResult.Item("mainid")
-                        prvid_temp = G11n.PSQLResult.Item("prvid")
-                        mainappname_temp = G11n.PSQLResult.Item("mainappname")
-                        mainappmemo_temp = G11n.PSQLResult.Item("memo")
-                        machinename_temp = G11n.PSQLResult.Item("machinename")
-                        username_temp = G11n.PSQLResult.Item("username")
-                        statusid = Int(G11n.PSQLResult.Item("statusid"))
-                        ftporlocal = G11n.PSQLResult.Item("ftporlocal")
-                        mainapppath_temp = G11n.PSQLResult.Item("mainapppath")
-                        waitexecute = Int(G11n.PSQLResult.Item("waitexecute"))
-                        waitclick = Int(G11n.PSQLResult.Item("waitclick"))
-                        lifelimit = Int(G11n.PSQLResult.Item("lifelimit"))
-                        roopnumber = Int(G11n.PSQLResult.Item("roopnumber"))
-                        roopcount = Int(G11n.PSQLResult.Item("roopcount"))
-                        enableui = G11n.PSQLResult.Item("enableui")
-                        clickui = G11n.PSQLResult.Item("clickui")
-                        duplicateui = G11n.PSQLResult.Item("duplicateui")
-                        othersettings = G11n.PSQLResult.Item("othersettings")
-                        accessdate = G11n.PSQLResult.Item("accessdate")
-                        createdate = G11n.PSQLResult.Item("createdate")
-                        realtime = Int(G11n.PSQLResult.Item("realtime"))
+                        UICrawlerCommon.PSQLResult.Read()
+                        mainid_temp = UICrawlerCommon.PSQLResult.Item("mainid")
+                        prvid_temp = UICrawlerCommon.PSQLResult.Item("prvid")
+                        mainappname_temp = UICrawlerCommon.PSQLResult.Item("mainappname")
+                        mainappmemo_temp = UICrawlerCommon.PSQLResult.Item("memo")
+                        machinename_temp = UICrawlerCommon.PSQLResult.Item("machinename")
+                        username_temp = UICrawlerCommon.PSQLResult.Item("username")
+                        statusid = Int(UICrawlerCommon.PSQLResult.Item("statusid"))
+                        ftporlocal = UICrawlerCommon.PSQLResult.Item("ftporlocal")
+                        mainapppath_temp = UICrawlerCommon.PSQLResult.Item("mainapppath")
+                        waitexecute = Int(UICrawlerCommon.PSQLResult.Item("waitexecute"))
+                        waitclick = Int(UICrawlerCommon.PSQLResult.Item("waitclick"))
+                        lifelimit = Int(UICrawlerCommon.PSQLResult.Item("lifelimit"))
+                        roopnumber = Int(UICrawlerCommon.PSQLResult.Item("roopnumber"))
+                        roopcount = Int(UICrawlerCommon.PSQLResult.Item("roopcount"))
+                        enableui = UICrawlerCommon.PSQLResult.Item("enableui")
+                        clickui = UICrawlerCommon.PSQLResult.Item("clickui")
+                        duplicateui = UICrawlerCommon.PSQLResult.Item("duplicateui")
+                        othersettings = UICrawlerCommon.PSQLResult.Item("othersettings")
+                        accessdate = UICrawlerCommon.PSQLResult.Item("accessdate")
+                        createdate = UICrawlerCommon.PSQLResult.Item("createdate")
+                        realtime = Int(UICrawlerCommon.PSQLResult.Item("realtime"))
 
                         mainid = mainid_temp
                         appnameid = "u" & mainid
@@ -732,22 +732,22 @@ Public Class UICrawlerAgent
 
                         'Set Base app's Status (2:running)
                         sqlstr_temp = "update maindb set statusid = 2 where mainid = " & mainid_temp & ";"
-                        G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                        UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                         sqlstr_temp = "select * from maindb where rootid > 0 and mainid = '" & mainid_temp & "';"
-                        If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                        If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
                             'Set App Table
                             sqlstr_temp = "delete from " & appnameid & " where life > 0;"
-                            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                             'Set App Database life
                             sqlstr_temp = "select id from " & appnameid & " order by id desc;"
-                            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                                G11n.PSQLResult.Read()
-                                appid_temp = Int(G11n.PSQLResult.Item("id"))
+                            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                                UICrawlerCommon.PSQLResult.Read()
+                                appid_temp = Int(UICrawlerCommon.PSQLResult.Item("id"))
                                 sqlstr_temp = "update " & appnameid & " set statusid = 0 where id = " & Str(appid_temp) & ";"
-                                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
                             End If
                         End If
 
@@ -755,7 +755,7 @@ Public Class UICrawlerAgent
 
                         'Set Base app's Status
                         sqlstr_temp = "update maindb set statusid = " & Str(MainStatus) & " where mainid = " & mainid_temp & ";"
-                        G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                        UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                         If (steplimit >= 0) Then
                             If (steplimit_temp >= steplimit) Then
@@ -767,7 +767,7 @@ Public Class UICrawlerAgent
 
                         'Register remaining steps
                         sqlstr_temp = "update userinfo set steplimit = '" & Trim(Str(steplimit)) & "' where username = '" & user_name_current & "';"
-                        G11n.PSQLConnectExecute(LoginInfo_LS, user_name_current, sqlstr_temp)
+                        UICrawlerCommon.PSQLConnectExecute(LoginInfo_LS, user_name_current, sqlstr_temp)
 
                     End If
                 End If
@@ -803,10 +803,10 @@ Public Class UICrawlerAgent
 
         'Int Database table Create
         sqlstr_temp = "select * from " & appnameid & ";"
-        If Not (G11n.PSQLExistTable(LoginInfo, user_name_current, sqlstr_temp)) Then
+        If Not (UICrawlerCommon.PSQLExistTable(LoginInfo, user_name_current, sqlstr_temp)) Then
 
             sqlstr_temp = "create table " & appnameid & "(id int primary key, mainid int, life int, kindsid int, kinds varchar(10), uinum int, uitext text, checkstatus int, prvid int, accessdate timestamp, createdate  timestamp, statusid int, md5 text, jpgdata text, clickbmpdata text, realtime int, tempflag2 int, tempflag3 int, tempflag4 int, tempflag5 int);"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
             'Start Execute
             Dim newfileWriter As New System.IO.StreamWriter(".\UI_Execute_temp")
@@ -849,7 +849,7 @@ Public Class UICrawlerAgent
 
             'Read Result File Start
             sqlstr_temp = "insert into " & appnameid & " values(1," & mainid & ", 0, 99, 'NAME', 1, '" & Replace(appname, "'", "''") & "', 0, 0, NOW(), NOW(), 1, '', '', '', 0, 0, 0, 0, 0);"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
             md5_temp = ""
             texttext_temp = ""
@@ -863,7 +863,7 @@ Public Class UICrawlerAgent
 
                 kinds_temp = Trim(UIReadFile.ReadLine())
 
-                kindsid_temp = G11n.UIKinds_search(kinds_temp)
+                kindsid_temp = UICrawlerCommon.UIKinds_search(kinds_temp)
                 enableflag_temp = UIReadFile.ReadLine()
                 text_temp = ""
                 text_temp = UIReadFile.ReadLine()
@@ -875,10 +875,10 @@ Public Class UICrawlerAgent
 
                 'Set App Database Life
                 sqlstr_temp = "select id from " & appnameid & " order by id desc;"
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                G11n.PSQLResult.Read()
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLResult.Read()
 
-                appUIid = Int(G11n.PSQLResult.Item("id"))
+                appUIid = Int(UICrawlerCommon.PSQLResult.Item("id"))
                 appUIid = appUIid + 1
 
                 If (kindsid_temp = 0) Then
@@ -890,10 +890,10 @@ Public Class UICrawlerAgent
 
                 'uinum Update Start
                 sqlstr_temp = "select * from " & appnameid & " where (kindsid = 7 and prvid = 1) or (kindsid = " & Str(kindsid_temp) & " and uitext = '" & text_temp & "' and prvid = 1) order by uinum desc;"
-                If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                    G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                    G11n.PSQLResult.Read()
-                    textid_temp = Int(G11n.PSQLResult.Item("uinum"))
+                If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                    UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                    UICrawlerCommon.PSQLResult.Read()
+                    textid_temp = Int(UICrawlerCommon.PSQLResult.Item("uinum"))
                     textid_temp = textid_temp + 1
                 Else
                     textid_temp = 1
@@ -910,7 +910,7 @@ Public Class UICrawlerAgent
                 Else
                     sqlstr_temp = "insert into " & appnameid & " values(" & Str(appUIid) & ", " & mainid & ", 1, " & Str(kindsid_temp) & ", '" & kinds_temp & "', " & Str(textid_temp) & ", '" & text_temp & "', " & Str(enableflag_temp) & ", 1, NOW(), NOW(), 0, '', '', '', 0, 0, 0, 0, 0);"
                 End If
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
             Loop
 
             UIReadFile.Close()
@@ -921,22 +921,22 @@ Public Class UICrawlerAgent
 
             System.IO.File.Delete(UIFileNameResult_full)
 
-            jpgdata_temp = G11n.base64_encord(".\temp.jpg")
+            jpgdata_temp = UICrawlerCommon.base64_encord(".\temp.jpg")
 
             If (duplicateui(14) = 1) Then
-                md5_temp_ssp = G11n.EncryptMD5(jpgdata_temp)
+                md5_temp_ssp = UICrawlerCommon.EncryptMD5(jpgdata_temp)
             Else
-                md5_temp_ssp = G11n.EncryptMD5(md5_temp)
+                md5_temp_ssp = UICrawlerCommon.EncryptMD5(md5_temp)
             End If
             sqlstr_temp = "update " & appnameid & " set md5 = '" & md5_temp_ssp & "' where id = " & Str(appWinid_temp) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
             If (System.IO.File.Exists(".\temp.bmp")) And (System.IO.File.Exists(".\temp.jpg")) Then
                 jpgdata_temp = jpgdata_temp.Replace("'", "''")
                 sqlstr_temp = ""
                 sqlstr_temp = sqlstr_temp & "update " & appnameid & " set jpgdata = '" & jpgdata_temp & "' where id = 1;"
                 sqlstr_temp = sqlstr_temp & "update " & appnameid & " set jpgdata = '" & jpgdata_temp & "' where id = " & Str(appWinid_temp) & ";"
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                 System.IO.File.Copy(".\temp.bmp", bmpdir & "\bmp\1.bmp", True)
                 System.IO.File.Copy(".\temp.jpg", bmpdir & "\jpg\1.jpg", True)
@@ -945,15 +945,15 @@ Public Class UICrawlerAgent
             End If
 
             sqlstr_temp = "select * from " & appnameid & " where prvid = 1 and statusid < 10;"
-            If Not (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+            If Not (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
                 sqlstr_temp = "update " & appnameid & " set statusid = 11 where id = 1;"
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
             End If
 
         End If
 
         sqlstr_temp = "select * from " & appnameid & " where statusid = 0 or statusid = 2;"
-        If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+        If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
 
             System.Threading.Thread.Sleep(sleep_time_execute)
             g_prvid = 1
@@ -990,10 +990,10 @@ Public Class UICrawlerAgent
                 g_prvid = 1
 
                 sqlstr_temp = "select * from " & appnameid & " where (statusid = 0 or statusid = 2) and id > 1;"
-            Loop While G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)
+            Loop While UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)
 
             sqlstr_temp = "update " & appnameid & " set statusid = 11 where id = 1;"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
         End If
 
@@ -1048,7 +1048,7 @@ Public Class UICrawlerAgent
     End Sub
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
-        If (G11n.PSQLConnect(LoginInfo, LoginInfo.UserId)) Then
+        If (UICrawlerCommon.PSQLConnect(LoginInfo, LoginInfo.UserId)) Then
             Main2()
             MainLoop()
         Else
@@ -1072,21 +1072,21 @@ Public Class UICrawlerAgent
         Dim datastoreserver_adduser_temp As String
         Dim password_postgres_temp As String
 
-        DataStored = G11n.Reg_Read("Software\UICA\Save", "0")
+        DataStored = UICrawlerCommon.Reg_Read("Software\UICA\Save", "0")
         If (DataStored = "Save") Then
-            UICLICENSE_temp = G11n.Reg_Read("Software\UICA\Save", "1")
-            UICSYNC_temp = G11n.Reg_Read("Software\UICA\Save", "2")
-            localport_temp = G11n.Reg_Read("Software\UICA\Save", "3")
-            DataStoreServer_temp = G11n.Reg_Read("Software\UICA\Save", "4")
-            DataStoreServerPort_temp = G11n.Reg_Read("Software\UICA\Save", "5")
-            LocalAccount_temp = G11n.Reg_Read("Software\UICA\Save", "6")
-            LocalPassword_temp = G11n.Reg_Read("Software\UICA\Save", "7")
-            uicshare_path_temp = G11n.Reg_Read("Software\UICA\Save", "8")
-            uicshare_path_issharedtemp = G11n.Reg_Read("Software\UICA\Save", "9")
-            postgrelocalpassword_temp = G11n.Reg_Read("Software\UICA\Save", "11")
-            datastoreserver_adduser_temp = G11n.Reg_Read("Software\UICA\Save", "12")
+            UICLICENSE_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "1")
+            UICSYNC_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "2")
+            localport_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "3")
+            DataStoreServer_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "4")
+            DataStoreServerPort_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "5")
+            LocalAccount_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "6")
+            LocalPassword_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "7")
+            uicshare_path_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "8")
+            uicshare_path_issharedtemp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "9")
+            postgrelocalpassword_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "11")
+            datastoreserver_adduser_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "12")
 
-            password_postgres_temp = G11n.DecryptString(LocalPassword_temp, public_key)
+            password_postgres_temp = UICrawlerCommon.DecryptString(LocalPassword_temp, public_key)
         Else
             UICLICENSE_temp = "Free"
             UICSYNC_temp = "localhost"
@@ -1137,7 +1137,7 @@ Public Class UICrawlerAgent
         LoginInfo.UserLawPassword = password_postgres_temp
         LoginInfo.UserPassword = LoginInfo.UserLawPassword
         LoginInfo_LS = LoginInfo
-        G11n.PostgreSQLPath_root = postgrelocalpassword_temp
+        UICrawlerCommon.PostgreSQLPath_root = postgrelocalpassword_temp
         taskpath_root = uicshare_path_temp
         Me.Show()
         WindowState = FormWindowState.Normal
@@ -1160,22 +1160,22 @@ Public Class UICrawlerAgent
 
         WriteData_num_temp = 0
         sqlstr_temp = "update " & appnameid & " set statusid = 12 where kindsid = 0;"
-        G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+        UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
         sqlstr_temp = "select * from " & appnameid & " where statusid = 0 or statusid = 2 order by id;"
 
-        If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-            G11n.PSQLResult.Read()
-            id_temp = Int(G11n.PSQLResult.Item("id"))
-            life_temp = Int(G11n.PSQLResult.Item("life"))
-            kindid_temp = Int(G11n.PSQLResult.Item("kindsid"))
-            uinum_temp = Int(G11n.PSQLResult.Item("uinum"))
-            uitext_temp = G11n.PSQLResult.Item("uitext")
-            checkstatus_temp = G11n.PSQLResult.Item("checkstatus")
-            prvid_temp = Int(G11n.PSQLResult.Item("prvid"))
-            clickbmpdata_temp = G11n.PSQLResult.Item("clickbmpdata")
-            apprealtime = Int(G11n.PSQLResult.Item("realtime"))
+        If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLResult.Read()
+            id_temp = Int(UICrawlerCommon.PSQLResult.Item("id"))
+            life_temp = Int(UICrawlerCommon.PSQLResult.Item("life"))
+            kindid_temp = Int(UICrawlerCommon.PSQLResult.Item("kindsid"))
+            uinum_temp = Int(UICrawlerCommon.PSQLResult.Item("uinum"))
+            uitext_temp = UICrawlerCommon.PSQLResult.Item("uitext")
+            checkstatus_temp = UICrawlerCommon.PSQLResult.Item("checkstatus")
+            prvid_temp = Int(UICrawlerCommon.PSQLResult.Item("prvid"))
+            clickbmpdata_temp = UICrawlerCommon.PSQLResult.Item("clickbmpdata")
+            apprealtime = Int(UICrawlerCommon.PSQLResult.Item("realtime"))
 
             uitext_temp = uitext_temp.Replace(Environment.NewLine, "<#CR>")
             uitext_temp = uitext_temp.Replace(Chr(13), "<#CR>")
@@ -1185,10 +1185,10 @@ Public Class UICrawlerAgent
             uitext_settext_temp = ""
 
             sqlstr_temp = "select * from " & appnameid & " where kindsid = 0 and prvid = " & prvid_temp & " order by id;"
-            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                G11n.PSQLResult.Read()
-                uitext_settext_temp = G11n.PSQLResult.Item("uitext")
+            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLResult.Read()
+                uitext_settext_temp = UICrawlerCommon.PSQLResult.Item("uitext")
             End If
 
             id_settext = uitext_settext_temp
@@ -1207,7 +1207,7 @@ Public Class UICrawlerAgent
             newfileWriter.WriteLine("##ENDHEADER##")
 
             sqlstr_temp = "update " & appnameid & " set statusid = 1 where id = " & Str(id_temp) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
 
             WriteData_num_temp = 1
@@ -1216,7 +1216,7 @@ Public Class UICrawlerAgent
 
             WriteData_temp(1, WriteData_num_temp) = "##STARTBLOCK##"
             WriteData_temp(2, WriteData_num_temp) = uitext_temp
-            WriteData_temp(3, WriteData_num_temp) = Trim(G11n.UIkinds_str(kindid_temp))
+            WriteData_temp(3, WriteData_num_temp) = Trim(UICrawlerCommon.UIkinds_str(kindid_temp))
             WriteData_temp(4, WriteData_num_temp) = Trim(Str(uinum_temp))
             WriteData_temp(5, WriteData_num_temp) = checkstatus_temp
             WriteData_temp(6, WriteData_num_temp) = uitext_settext_temp
@@ -1271,10 +1271,10 @@ Public Class UICrawlerAgent
         appWinid_temp = CStr(0)
 
         sqlstr_temp = "select * from " & appnameid & " where id = " & Str(f_prvid) & ";"
-        If G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp) Then
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-            G11n.PSQLResult.Read()
-            life = Int(G11n.PSQLResult.Item("life"))
+        If UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp) Then
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLResult.Read()
+            life = Int(UICrawlerCommon.PSQLResult.Item("life"))
         Else
             life = 0
         End If
@@ -1300,7 +1300,7 @@ Public Class UICrawlerAgent
 
             kinds_temp = Trim(UIReadFile.ReadLine())
 
-            kindsid_temp = G11n.UIKinds_search(kinds_temp)
+            kindsid_temp = UICrawlerCommon.UIKinds_search(kinds_temp)
             enableflag_temp = UIReadFile.ReadLine()
             text_temp = ""
             text_temp = UIReadFile.ReadLine()
@@ -1314,10 +1314,10 @@ Public Class UICrawlerAgent
             appUIid = 0
 
             sqlstr_temp = "select * from " & appnameid & " order by id desc;"
-            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                G11n.PSQLResult.Read()
-                appUIid = Int(G11n.PSQLResult.Item("id"))
+            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLResult.Read()
+                appUIid = Int(UICrawlerCommon.PSQLResult.Item("id"))
             End If
 
             appUIid = appUIid + 1
@@ -1329,10 +1329,10 @@ Public Class UICrawlerAgent
             text_temp = text_temp.Replace("'", "''")
             kinds_temp = kinds_temp.Replace("'", "''")
             sqlstr_temp = "select * from " & appnameid & " where (kindsid = 7 and prvid = " & Str(f_prvid) & ") or (kindsid = " & Str(kindsid_temp) & " and uitext = '" & text_temp & "' and prvid = " & Str(f_prvid) & ") order by uinum desc;"
-            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                G11n.PSQLResult.Read()
-                textid_temp = Int(G11n.PSQLResult.Item("uinum"))
+            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLResult.Read()
+                textid_temp = Int(UICrawlerCommon.PSQLResult.Item("uinum"))
                 textid_temp = textid_temp + 1
             Else
                 textid_temp = 1
@@ -1349,7 +1349,7 @@ Public Class UICrawlerAgent
             Else
                 sqlstr_temp = "insert into " & appnameid & " values(" & Str(appUIid) & ", " & mainid & ", " & Str(life) & ", " & Str(kindsid_temp) & ", '" & kinds_temp & "', " & Str(textid_temp) & ", '" & text_temp & "', " & Str(enableflag_temp) & ", " & Str(f_prvid) & ", NOW(), NOW(), 0, '', '', '', 0, 0, 0, 0, 0);"
             End If
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
         Loop
 
@@ -1358,44 +1358,44 @@ Public Class UICrawlerAgent
         System.IO.File.Delete(UIFileNameResult_full)
 
         md5_temp_ssp = ""
-        jpgdata_temp = G11n.base64_encord(".\temp.jpg")
+        jpgdata_temp = UICrawlerCommon.base64_encord(".\temp.jpg")
 
         If (duplicateui(14) = 1) Then
-            md5_temp_ssp = G11n.EncryptMD5(jpgdata_temp)
+            md5_temp_ssp = UICrawlerCommon.EncryptMD5(jpgdata_temp)
         Else
-            md5_temp_ssp = G11n.EncryptMD5(md5_temp)
+            md5_temp_ssp = UICrawlerCommon.EncryptMD5(md5_temp)
         End If
         sqlstr_temp = "update " & appnameid & " set md5 = '" & md5_temp_ssp & "' where id = " & Str(appWinid_temp) & ";"
 
-        G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+        UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
         'Fin app check prv
         sqlstr_temp = "select * from " & appnameid & " where prvid = " & Str(f_prvid) & " and statusid < 10;"
-        If Not (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+        If Not (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
             sqlstr_temp = "update " & appnameid & " set statusid = 11 where id = " & Str(f_prvid) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
         End If
 
         'Fin app check all
         sqlstr_temp = "select * from " & appnameid & " where id <> " & Str(appWinid_temp) & " and kindsid = 0 and md5 ='" & md5_temp_ssp & "';"
-        If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+        If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
 
             sqlstr_temp = "update " & appnameid & " set statusid = 11 where id = " & Str(f_prvid) & ";"
             sqlstr_temp = sqlstr_temp & "update " & appnameid & " set statusid = 13 where kindsid > 0 and prvid = " & Str(f_prvid) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
         End If
 
         If (System.IO.File.Exists(".\temp.bmp")) And (System.IO.File.Exists(".\temp.jpg")) Then
             jpgdata_temp = jpgdata_temp.Replace("'", "''")
             sqlstr_temp = "update " & appnameid & " set jpgdata = '" & jpgdata_temp & "' where id = " & Str(appWinid_temp) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
             sqlstr_temp = "select * from maindb where rootid > 0 and mainid = " & mainid & ";"
-            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
                 sqlstr_temp = "update " & appnameid & " set jpgdata = '" & jpgdata_temp & "' where id = 1;"
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
                 System.IO.File.Copy(".\temp.bmp", bmpdir & "\bmp\1.bmp", True)
                 System.IO.File.Copy(".\temp.jpg", bmpdir & "\jpg\1.jpg", True)
@@ -1426,16 +1426,16 @@ Public Class UICrawlerAgent
         If (currentid_temp > 1) Then
 
             sqlstr_temp = "select * from " & appnameid & " where id = " & Str(currentid_temp) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-            G11n.PSQLResult.Read()
-            id_temp = Int(G11n.PSQLResult.Item("id"))
-            kindid_temp = Int(G11n.PSQLResult.Item("kindsid"))
-            uinum_temp = Int(G11n.PSQLResult.Item("uinum"))
-            uitext_temp = G11n.PSQLResult.Item("uitext")
-            checkstatus_temp = G11n.PSQLResult.Item("checkstatus")
-            prvid_temp = Int(G11n.PSQLResult.Item("prvid"))
-            clickbmpdata_temp = G11n.PSQLResult.Item("clickbmpdata")
-            realtime_temp = Int(G11n.PSQLResult.Item("realtime"))
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLResult.Read()
+            id_temp = Int(UICrawlerCommon.PSQLResult.Item("id"))
+            kindid_temp = Int(UICrawlerCommon.PSQLResult.Item("kindsid"))
+            uinum_temp = Int(UICrawlerCommon.PSQLResult.Item("uinum"))
+            uitext_temp = UICrawlerCommon.PSQLResult.Item("uitext")
+            checkstatus_temp = UICrawlerCommon.PSQLResult.Item("checkstatus")
+            prvid_temp = Int(UICrawlerCommon.PSQLResult.Item("prvid"))
+            clickbmpdata_temp = UICrawlerCommon.PSQLResult.Item("clickbmpdata")
+            realtime_temp = Int(UICrawlerCommon.PSQLResult.Item("realtime"))
 
             uitext_temp = uitext_temp.Replace(Environment.NewLine, "<#CR>")
             uitext_temp = uitext_temp.Replace(Chr(13), "<#CR>")
@@ -1444,15 +1444,15 @@ Public Class UICrawlerAgent
             'Prv Order Enter check start
             uitext_settext_temp = ""
             sqlstr_temp = "select * from " & appnameid & " where kindsid = 0 and prvid = " & prvid_temp & " order by id;"
-            If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-                G11n.PSQLResult.Read()
-                uitext_settext_temp = G11n.PSQLResult.Item("uitext")
+            If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLResult.Read()
+                uitext_settext_temp = UICrawlerCommon.PSQLResult.Item("uitext")
             End If
             'Prv Order Enter check end
 
             If (kindid_temp = 13) Or (kindid_temp = 14) Then
-                G11n.base64_decord(clickbmpdata_temp, ".\clickbmp_" & Trim(Str(id_temp)) & ".bmp")
+                UICrawlerCommon.base64_decord(clickbmpdata_temp, ".\clickbmp_" & Trim(Str(id_temp)) & ".bmp")
             End If
 
             WriteData_num_temp = WriteData_num_temp + 1
@@ -1460,7 +1460,7 @@ Public Class UICrawlerAgent
 
             WriteData_temp(1, WriteData_num_temp) = "##STARTBLOCK##"
             WriteData_temp(2, WriteData_num_temp) = uitext_temp
-            WriteData_temp(3, WriteData_num_temp) = Trim(G11n.UIkinds_str(kindid_temp))
+            WriteData_temp(3, WriteData_num_temp) = Trim(UICrawlerCommon.UIkinds_str(kindid_temp))
             WriteData_temp(4, WriteData_num_temp) = Trim(Str(uinum_temp))
             WriteData_temp(5, WriteData_num_temp) = checkstatus_temp
             WriteData_temp(6, WriteData_num_temp) = uitext_settext_temp
@@ -1488,37 +1488,37 @@ Public Class UICrawlerAgent
         success_temp = 0
         'current root
         sqlstr_temp = "select * from maindb where prvid = " & Str(currentid_temp) & ";"
-        If (G11n.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
+        If (UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp)) Then
 
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-            G11n.PSQLResult.Read()
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLResult.Read()
 
             'current app
-            mainid_temp = G11n.PSQLResult.Item("mainid")
+            mainid_temp = UICrawlerCommon.PSQLResult.Item("mainid")
             tablename_temp = "u" & mainid_temp
 
             sqlstr_temp = "update maindb set statusid = 1 where prvid = " & currentid_temp & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
             sqlstr_temp = "select id from " & appnameid & " order by id desc;"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-            G11n.PSQLResult.Read()
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLResult.Read()
 
-            maxid_temp = Int(G11n.PSQLResult.Item("id"))
+            maxid_temp = Int(UICrawlerCommon.PSQLResult.Item("id"))
 
             sqlstr_temp = "update " & tablename_temp & " set statusid = 0 where id = " & Str(maxid_temp) & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
 
             'pass ftp check
             sqlstr_temp = "select * from maindb where prvid = " & currentid_temp & ";"
-            G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
-            Do While (G11n.PSQLResult.Read())
+            UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+            Do While (UICrawlerCommon.PSQLResult.Read())
 
-                mainid_temp = G11n.PSQLResult.Item("mainid")
+                mainid_temp = UICrawlerCommon.PSQLResult.Item("mainid")
                 goto_idlast_combi(mainid_temp)
 
                 sqlstr_temp = "select * from maindb where prvid = " & mainid_temp & ";"
-                G11n.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
+                UICrawlerCommon.PSQLConnectExecute(LoginInfo, user_name_current, sqlstr_temp)
             Loop
         Else
             success_temp = -1

@@ -126,8 +126,8 @@ Partial Public Class FormUICrawlerClient
         ' The new id is the highest existing id plus one, e.g. 41 gives 42. If the table has no
         ' rows, nothing is added at all.
         sqlstr = "select id from " & AppTableName & " order by id desc;"
-        If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+        If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             PSQLResult.Read()
             max_mainid = Int(PSQLResult("id"))
             max_mainid = max_mainid + 1
@@ -135,8 +135,8 @@ Partial Public Class FormUICrawlerClient
             ' needed before the value goes into SQL or a node key.
             new_id = Trim(Str(max_mainid))
             sqlstr = "select * from " & AppTableName & " where id = " & parent_id & " ;"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 PSQLResult.Read()
                 Dim sqlid As String = CStr(PSQLResult("id"))
                 strLife = CStr(PSQLResult("life"))
@@ -161,7 +161,7 @@ Partial Public Class FormUICrawlerClient
                     & ", " & Trim(Str(strKINDSID)) & ", '" & Replace(strKINDS, "'", "''") & "'," & Trim(Str(struinum)) & ", '" & strEditedUITEXT & "', 0, " & parent_id _
                     & ", NOW(), NOW(), 0, '', '', 0, 0, 0, 0, 0);"
 
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 ' The kinds id is used as both the normal and the selected image index.
                 CurrentNode.Nodes.Add(new_id, strUITEXT, strKINDSID, strKINDSID)
 
@@ -209,10 +209,10 @@ Partial Public Class FormUICrawlerClient
             strEditedUITEXT = strUITEXT
             strEditedUITEXT = Trim(Replace(strEditedUITEXT, "'", "''"))
             sqlstr = "select * from maindb where mainid = " & l_mainIDstr & ";"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
                 sqlstr = ""
                 sqlstr = sqlstr & "update maindb set memo = '" & strEditedUITEXT & "' where mainid = " & l_mainIDstr & ";"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             End If
         End If
     End Sub
@@ -259,7 +259,7 @@ Partial Public Class FormUICrawlerClient
             ' rootid is this run with status 1.
             Dim sqlstr As String = "update maindb set statusid = 1 where mainid = '" & CombinationViewMainID & "';"
             sqlstr = sqlstr & "update maindb set statusid = 1 where prvid > 0 and rootid = '" & CombinationViewMainID & "';"
-            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             TreeViewCombinationView.Cursor = Cursors.Default
 
             Combination_ReloadTree()
@@ -292,8 +292,8 @@ Partial Public Class FormUICrawlerClient
         Dim delete_id As String
         Dim sqlstr As String
         sqlstr = "select * from maindb where prvid = " & parent_id & " order by mainid;"
-        If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+        If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             Do While PSQLResult.Read()
                 delete_id = PSQLResult("mainid")
                 Combination_Delete_NodeRecord(delete_id)
@@ -301,7 +301,7 @@ Partial Public Class FormUICrawlerClient
                 ' this reader. The child list is therefore queried again after each deletion. The
                 ' loop ends once no child rows are left.
                 sqlstr = "select * from maindb where prvid = " & parent_id & " order by mainid;"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             Loop
         End If
     End Sub
@@ -313,23 +313,23 @@ Partial Public Class FormUICrawlerClient
         Dim delete_id As Integer
         Dim sqlstr As String
         sqlstr = "select * from maindb where prvid = " & parent_id & " order by mainid;"
-        If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+        If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             Do While PSQLResult.Read()
                 delete_id = PSQLResult("mainid")
                 Combination_Delete_NodeRecord(delete_id)
                 sqlstr = "select * from maindb where prvid = " & parent_id & ";"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             Loop
         End If
         ' tableも消す！
         sqlstr = "delete from maindb where mainid = " & parent_id & ";"
-        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
         ' The node's table name is PRE_AppTableName followed by its id, e.g. id 12 gives
         ' PRE_AppTableName & "12".
         Dim delete_tablename As String = PRE_AppTableName & parent_id
         sqlstr = "drop table " & delete_tablename & ";"
-        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
 
         Dim element As TreeNode
         ' Only the first tree node with this name is removed; Remove also takes its subtree.
@@ -393,8 +393,8 @@ Partial Public Class FormUICrawlerClient
         Dim parent_id As Integer = TreeViewCombinationView.SelectedNode.Name
         Dim sqlstr As String = "select * from maindb where mainid = " & Trim(Str(parent_id)) & ";"
 
-        If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+        If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
             PSQLResult.Read()
             Dim parent_rootid As String = CStr(PSQLResult("rootid"))
 
@@ -412,8 +412,8 @@ Partial Public Class FormUICrawlerClient
             ' The new main id is the highest mainid plus one, e.g. 57 gives 58 and table
             ' PRE_AppTableName & "58". An empty maindb starts at 1.
             sqlstr = "select * from maindb order by mainid desc;"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 PSQLResult.Read()
                 max_mainid = Int(PSQLResult("mainid"))
                 max_mainid = max_mainid + 1
@@ -424,8 +424,8 @@ Partial Public Class FormUICrawlerClient
 
             Dim source_tablename As String
             sqlstr = "select * from maindb where mainid = " & DraggingMainID & ";"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 PSQLResult.Read()
                 Dim sql_mainid As String = CStr(PSQLResult("mainid"))
                 Dim sql_rootid As String = CStr(PSQLResult("rootid"))
@@ -505,12 +505,12 @@ Partial Public Class FormUICrawlerClient
                 sqlstr = sqlstr & " 0,"
                 sqlstr = sqlstr & " 0,"
                 sqlstr = sqlstr & " 0);"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 source_tablename = PRE_AppTableName & DraggingMainID
                 ' Node id "0" (set by copy) clones the whole source table.
                 If DraggingNodeid = "0" Then
                     sqlstr = "create table " & new_tablename & " as select * from " & source_tablename & ";"
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 Else
                     ' The table is created and the dragged row copied in one batch. The loop then
                     ' follows prvid upward, copying each ancestor row, and stops at the first
@@ -519,21 +519,21 @@ Partial Public Class FormUICrawlerClient
                     sqlstr = "create table " & new_tablename & "(id int primary key, mainid int, life int, kindsid int, kinds varchar(10), uinum int, uitext text, checkstatus int, prvid int, accessdate timestamp, createdate  timestamp, statusid int, md5 text, jpgdata text, clickbmpdata text, realtime int, tempflag2 int, tempflag3 int, tempflag4 int, tempflag5 int);"
 
                     sqlstr = sqlstr & "insert into " & new_tablename & " select * from " & source_tablename & " where id = " & DraggingNodeid & ";"
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
 
                     sqlstr = "select * from " & source_tablename & " where id = " & DraggingNodeid & ";"
-                    If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
-                        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                    If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+                        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                         Do While PSQLResult.Read()
                             Dim source_prvid As Integer = CInt(PSQLResult("prvid"))
                             sqlstr = "insert into " & new_tablename & " select * from " & source_tablename & " where id = " & Trim(Str(source_prvid)) & ";"
-                            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                             sqlstr = "select * from " & source_tablename & " where id = " & Trim(Str(source_prvid)) & ";"
-                            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
+                            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sqlstr) Then
                             Else
                                 Exit Do
                             End If
-                            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                         Loop
                     End If
                 End If
@@ -544,7 +544,7 @@ Partial Public Class FormUICrawlerClient
                 sqlstr = sqlstr & "update " & new_tablename & " set life = 0;"
                 sqlstr = sqlstr & "update " & new_tablename & " set statusid = 11;"
 
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 ' The new main id is the node key, and image 17 marks a pasted run.
                 ptree_temp.Nodes.Add(Trim(Str(max_mainid)), sql_mainappname, 17, 17)
                 ptree_temp.Nodes(Trim(Str(max_mainid))).EnsureVisible()
@@ -576,7 +576,7 @@ Partial Public Class FormUICrawlerClient
             ' its children only while FirstDelete_Flag is set, and then clears the flag.
             If p_node.Checked Then
                 sqlstr = "update " & AppTableName & " set statusid = 15 where id = " & e.Node.Name & " ;"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 Tree_Color(p_node, 15)
             Else
                 If FirstDelete_Flag Then
@@ -586,7 +586,7 @@ Partial Public Class FormUICrawlerClient
             End If
             If p_node Is Nothing Then
                 sqlstr = "update maindb set statusid = 4 where mainid = '" & CombinationViewMainID & "';"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sqlstr)
                 FirstDelete_Flag = True
             End If
         End If

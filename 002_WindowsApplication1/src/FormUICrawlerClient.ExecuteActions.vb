@@ -282,7 +282,7 @@ Partial Public Class FormUICrawlerClient
                 currentid = DataGridViewExecute.Rows(i).Cells("ColumnMainID").Value
                 tmp_str = "delete from maindb where mainid = '" + SqlText(currentid) + "';"
 
-                Call G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
+                Call UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
                 ' This stores an empty string under the id rather than removing the key. Later
                 ' lookups find "" instead of a missing entry. Hashtable also adds the key if it
                 ' was not present.
@@ -307,7 +307,7 @@ Partial Public Class FormUICrawlerClient
                 Table_ID = PRE_AppTableName + currentid
                 If IsSafeTableName(Table_ID) Then
                     tmp_str = "drop table " + Table_ID + ";"
-                    Call G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
+                    Call UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
                 End If
             End If
         Next
@@ -333,7 +333,7 @@ Partial Public Class FormUICrawlerClient
         ' Execute first resets the realtime counter, both on the form and in the database, for the
         ' job shown in the single view. Only after that does it queue the checked rows.
         tmp_str = "update maindb set realtime = 0 where mainid = '" + SqlText(SingleViewMainID) + "';"
-        Call G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
+        Call UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
 
         ' The window is minimized before the jobs are queued, so it is already out of the way when
         ' they are marked.
@@ -356,7 +356,7 @@ Partial Public Class FormUICrawlerClient
                 ' job, and the second marks every row under it as root whose prvid is above zero.
                 ' Rows with prvid 0 under that root are not touched.
                 tmp_str = tmp_str + "update maindb set statusid = 1 where prvid > 0 and rootid = '" + SqlText(currentid) + "';"
-                Call G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
+                Call UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
             End If
 
         Next
@@ -373,7 +373,7 @@ Partial Public Class FormUICrawlerClient
                 ' Reset changes only the selected row itself. Unlike Execute, it does not also
                 ' update the rows that have this job as root.
                 tmp_str = "update maindb set statusid = 5 where mainid = '" + SqlText(CStr(DataGridViewExecute.Rows(i).Cells("ColumnMainID").Value)) + "';"
-                Call G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
+                Call UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, tmp_str)
             End If
         Next
 

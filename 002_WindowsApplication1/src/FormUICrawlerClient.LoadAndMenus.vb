@@ -6,7 +6,7 @@ Partial Public Class FormUICrawlerClient
 
     Private Sub FormUICrawlerClient_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
-        Dim userregist As String = G11n.Reg_Read("Software\UIC\Regist", "0")
+        Dim userregist As String = UICrawlerCommon.Reg_Read("Software\UIC\Regist", "0")
         Dim temppassword As String, temphostname As String, tempserveraddress As String, tempserverport As String
         Dim templicense As String, tempenckey As String, tempusername As String, tempregist As String
         Dim tempuserpassword As String
@@ -25,24 +25,24 @@ Partial Public Class FormUICrawlerClient
         ' The log is cleared at every start, before the first entry is written, so it holds only
         ' this session. The path is relative to the working directory.
         File.Delete(".\UICLog.txt")
-        G11n.AddErrorLog("Start UICrawler")
+        UICrawlerCommon.AddErrorLog("Start UICrawler")
 
         ' A saved login is restored only while the value is "Login". Closing the form writes
         ' "Logoff" and deletes values 1 to 8.
-        Dim tempUserInfo As String = G11n.Reg_Read("Software\UIC\Info", "0")
+        Dim tempUserInfo As String = UICrawlerCommon.Reg_Read("Software\UIC\Info", "0")
         If tempUserInfo = "Login" Then
 
-            templicense = G11n.Reg_Read("Software\UIC\Info", "1")
-            temphostname = G11n.Reg_Read("Software\UIC\Info", "2")
-            temppassword = G11n.Reg_Read("Software\UIC\Info", "3")
-            tempserveraddress = G11n.Reg_Read("Software\UIC\Info", "4")
-            tempserverport = G11n.Reg_Read("Software\UIC\Info", "5")
-            tempusername = G11n.Reg_Read("Software\UIC\Info", "6")
-            tempuserpassword = G11n.Reg_Read("Software\UIC\Info", "7")
-            tempregist = G11n.Reg_Read("Software\UIC\Info", "8")
+            templicense = UICrawlerCommon.Reg_Read("Software\UIC\Info", "1")
+            temphostname = UICrawlerCommon.Reg_Read("Software\UIC\Info", "2")
+            temppassword = UICrawlerCommon.Reg_Read("Software\UIC\Info", "3")
+            tempserveraddress = UICrawlerCommon.Reg_Read("Software\UIC\Info", "4")
+            tempserverport = UICrawlerCommon.Reg_Read("Software\UIC\Info", "5")
+            tempusername = UICrawlerCommon.Reg_Read("Software\UIC\Info", "6")
+            tempuserpassword = UICrawlerCommon.Reg_Read("Software\UIC\Info", "7")
+            tempregist = UICrawlerCommon.Reg_Read("Software\UIC\Info", "8")
             ' The stored password is decrypted with public_key. The result is used for both
             ' password fields.
-            tempenckey = G11n.DecryptString(tempuserpassword, public_key)
+            tempenckey = UICrawlerCommon.DecryptString(tempuserpassword, public_key)
 
             UICLicense = templicense
             Logininfo.ServerAddress = tempserveraddress
@@ -58,7 +58,7 @@ Partial Public Class FormUICrawlerClient
 
             ' If the connection fails, the login form is shown, but the mode settings below still
             ' run.
-            If G11n.PSQLConnect(Logininfo, Logininfo.UserId) = True Then
+            If UICrawlerCommon.PSQLConnect(Logininfo, Logininfo.UserId) = True Then
                 Me.Enabled = True
 
                 EexcuteDBList()
@@ -70,7 +70,7 @@ Partial Public Class FormUICrawlerClient
             ' The mode comes from Regist value "1", not from Info value "8". Only "Beta" gives a
             ' limit of 100, tab 1 and import/export. Anything else gives free mode with a limit of
             ' 1.
-            tempregist = G11n.Reg_Read("Software\UIC\Regist", "1")
+            tempregist = UICrawlerCommon.Reg_Read("Software\UIC\Regist", "1")
             If tempregist = "Beta" Then
                 Freemode = False
                 UICActivated = True
@@ -113,15 +113,15 @@ Partial Public Class FormUICrawlerClient
 
         ' This clears the saved login for every instance, because all instances share this
         ' registry key.
-        G11n.Reg_Write("Software\UIC\Info", "0", "Logoff")
-        G11n.Reg_Delete("Software\UIC\Info", "1")
-        G11n.Reg_Delete("Software\UIC\Info", "2")
-        G11n.Reg_Delete("Software\UIC\Info", "3")
-        G11n.Reg_Delete("Software\UIC\Info", "4")
-        G11n.Reg_Delete("Software\UIC\Info", "5")
-        G11n.Reg_Delete("Software\UIC\Info", "6")
-        G11n.Reg_Delete("Software\UIC\Info", "7")
-        G11n.Reg_Delete("Software\UIC\Info", "8")
+        UICrawlerCommon.Reg_Write("Software\UIC\Info", "0", "Logoff")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "1")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "2")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "3")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "4")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "5")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "6")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "7")
+        UICrawlerCommon.Reg_Delete("Software\UIC\Info", "8")
 
         Select Case PSQL IsNot Nothing
             Case True
@@ -245,10 +245,10 @@ Partial Public Class FormUICrawlerClient
 
             ' The rows are ordered descending, so the first row read holds the highest mainid.
             execsql = "select * from maindb order by mainid desc;"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, execsql) Then
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
-                G11n.PSQLResult.Read()
-                tempdata = Int(G11n.PSQLResult.Item("mainid"))
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, execsql) Then
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                UICrawlerCommon.PSQLResult.Read()
+                tempdata = Int(UICrawlerCommon.PSQLResult.Item("mainid"))
                 mainid = tempdata + 1
             Else
                 mainid = 1
@@ -271,10 +271,10 @@ Partial Public Class FormUICrawlerClient
                         ' The highest id is read again for each record, so every imported record
                         ' gets the next free mainid and its own table.
                         execsql = "select * from maindb order by mainid desc;"
-                        If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, execsql) Then
-                            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
-                            G11n.PSQLResult.Read()
-                            tempdata = Int(G11n.PSQLResult.Item("mainid"))
+                        If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, execsql) Then
+                            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                            UICrawlerCommon.PSQLResult.Read()
+                            tempdata = Int(UICrawlerCommon.PSQLResult.Item("mainid"))
                             mainid = tempdata + 1
                         Else
                             mainid = 1
@@ -291,7 +291,7 @@ Partial Public Class FormUICrawlerClient
                                   "'111000000000000', " & _
                                   "NOW(), NOW(), 0, 0, 0, 0, 0);"
 
-                        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
 
                         execsql = "create table " & tablename & "(" & _
                                 "id int primary key, " & _
@@ -314,7 +314,7 @@ Partial Public Class FormUICrawlerClient
                                 "tempflag4 int, " & _
                                 "tempflag5 int" & _
                                 ");"
-                        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
 
 
                     Case "##ENDMAINDBRECORD##"
@@ -353,7 +353,7 @@ Partial Public Class FormUICrawlerClient
                                 execsql = "update maindb set " & fd & " = " & SqlTextLiteral(temptext) & " where mainid = " & mainid & ";"
                             Case Else
                         End Select
-                        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
 
                     Case "##ENDMAINDBCOLUMN##"
                     Case "##STARTUSERDBRECORD##"
@@ -369,7 +369,7 @@ Partial Public Class FormUICrawlerClient
                         If fd = "id" Then
                             realid = Int(temptext)
                             execsql = "insert into " & tablename & " values(" & Trim(Str(realid)) & ", " & Trim(Str(mainid)) & ", 0, 99, 'NAME', 1, '', 0, 0, NOW(), NOW(), 1, '', '', '', 0, 0, 0, 0, 0);"
-                            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
                         End If
 
                         fd2 = stream.ReadLine
@@ -386,7 +386,7 @@ Partial Public Class FormUICrawlerClient
                             Case Else
                         End Select
 
-                        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
+                        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, execsql)
 
                     Case "##ENDUSERDBCOLUMN##"
                     Case "##ENDEXPORTEDDATA##" : Exit While
@@ -416,7 +416,7 @@ Partial Public Class FormUICrawlerClient
         PrintingForm = Me
 
         pd = New System.Drawing.Printing.PrintDocument
-        AddHandler pd.PrintPage, AddressOf G11n.pd_PrintPage
+        AddHandler pd.PrintPage, AddressOf UICrawlerCommon.pd_PrintPage
 
         printSetup = New PageSetupDialog
         printSetup.Document = pd

@@ -221,7 +221,7 @@ Partial Public Class FormUICrawlerClient
                 ReDim Preserve WriteData_temp(8, WriteData_num_temp)
                 WriteData_temp(1, WriteData_num_temp) = "##STARTBLOCK##"
                 WriteData_temp(2, WriteData_num_temp) = uitext
-                WriteData_temp(3, WriteData_num_temp) = Trim(G11n.UIkinds_str(kindsid))
+                WriteData_temp(3, WriteData_num_temp) = Trim(UICrawlerCommon.UIkinds_str(kindsid))
                 WriteData_temp(4, WriteData_num_temp) = Trim(Str(uinum))
                 WriteData_temp(5, WriteData_num_temp) = checkstatus
                 WriteData_temp(6, WriteData_num_temp) = prv_uitext
@@ -284,7 +284,7 @@ Partial Public Class FormUICrawlerClient
             ReDim Preserve WriteData_temp(8, WriteData_num_temp)
             WriteData_temp(1, WriteData_num_temp) = "##STARTBLOCK##"
             WriteData_temp(2, WriteData_num_temp) = uitext
-            WriteData_temp(3, WriteData_num_temp) = Trim(G11n.UIkinds_str(kindsid))
+            WriteData_temp(3, WriteData_num_temp) = Trim(UICrawlerCommon.UIkinds_str(kindsid))
             WriteData_temp(4, WriteData_num_temp) = Trim(Str(uinum))
             WriteData_temp(5, WriteData_num_temp) = checkstatus
             WriteData_temp(6, WriteData_num_temp) = prv_uitext

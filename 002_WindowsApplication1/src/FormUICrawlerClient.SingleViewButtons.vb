@@ -159,7 +159,7 @@ Partial Public Class FormUICrawlerClient
                 SingleViewButtonExecuteTree.BackColor = Color.FromKnownColor(KnownColor.Control)
                 SingleViewButtonExecuteTree.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
                 If Not SingleViewCurrentNodeName = "" Then
-                    For Each tn As TreeNode In G11n.GetAllNodes(TreeViewSingleView.Nodes)
+                    For Each tn As TreeNode In UICrawlerCommon.GetAllNodes(TreeViewSingleView.Nodes)
                         If tn.Name = SingleViewCurrentNodeName Then
                             TreeViewSingleView.SelectedNode = tn
                             TreeViewSingleView.SelectedNode.Expand()
@@ -233,7 +233,7 @@ Partial Public Class FormUICrawlerClient
                 CombinationViewButtonExecuteTree.BackColor = Color.FromKnownColor(KnownColor.Control)
                 CombinationViewButtonExecuteTree.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
                 If Not CombinationViewCurrentNode = "" Then
-                    For Each tn As TreeNode In G11n.GetAllNodes(TreeViewCombinationView.Nodes)
+                    For Each tn As TreeNode In UICrawlerCommon.GetAllNodes(TreeViewCombinationView.Nodes)
                         If tn.Name = CombinationViewCurrentNode Then
                             TreeViewCombinationView.SelectedNode = tn
                             TreeViewCombinationView.SelectedNode.Expand()
@@ -391,7 +391,7 @@ Partial Public Class FormUICrawlerClient
                 curtreenode.Nodes.Add(getmardpos, getmainmemo, getmardkindsid, getmardkindsid)
 
 
-                For Each tn1 As TreeNode In G11n.GetAllNodes(TreeViewSingleView.Nodes)
+                For Each tn1 As TreeNode In UICrawlerCommon.GetAllNodes(TreeViewSingleView.Nodes)
                     If tn1.Name = getmardpos Then
                         curtreenode = tn1
                         curtreenode.Checked = False
@@ -400,7 +400,7 @@ Partial Public Class FormUICrawlerClient
                     End If
                 Next
 
-                For Each tn As TreeNode In G11n.GetAllNodes(TreeViewSingleView.Nodes)
+                For Each tn As TreeNode In UICrawlerCommon.GetAllNodes(TreeViewSingleView.Nodes)
                     If tn.Name = SingleViewCurrentNodeName Then
                         TreeViewSingleView.SelectedNode = tn
                         TreeViewSingleView.Focus()
@@ -506,7 +506,7 @@ Partial Public Class FormUICrawlerClient
                 Call PSQLConnectExecute(Logininfo, Logininfo.UserId, exist_sql)
                 curtreenode.Nodes.Add(getmardpos, getmainmemo, getmardkindsid, getmardkindsid)
 
-                For Each tn As TreeNode In G11n.GetAllNodes(TreeViewSingleView.Nodes)
+                For Each tn As TreeNode In UICrawlerCommon.GetAllNodes(TreeViewSingleView.Nodes)
                     If tn.Name = getmardpos Then
                         curtreenode = tn
                         curtreenode.Checked = False

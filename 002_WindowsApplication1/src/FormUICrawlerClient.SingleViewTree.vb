@@ -12,7 +12,7 @@ Partial Public Class FormUICrawlerClient
             If TreeViewSingleView.Enabled = True And current_node IsNot Nothing Then
                 If current_node.Checked = True Then
                     sql_text = "update " & AppTableName & " set statusid = 15 where id = " & e.Node.Name & " ;"
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
                     Tree_Color(current_node, 15)
                 Else
                     Delete_Children(current_node)
@@ -21,17 +21,17 @@ Partial Public Class FormUICrawlerClient
                     If Me.CheckBoxSingleViewRealtime.Checked = True Then
                         sql_text = sql_text & "update " & AppTableName & " set realtime = 1 where id = " & current_node.Name & " ;"
                     End If
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
                     Tree_Color(current_node, 2)
                 End If
                 If current_node Is Nothing Then
                     sql_text = "update maindb set statusid = 4 where mainid = '" & SingleViewMainID & "';"
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
                     FirstDelete_Flag = True
                 End If
             End If
 
-            For Each tree_node In G11n.GetAllNodes(Me.TreeViewSingleView.Nodes)
+            For Each tree_node In UICrawlerCommon.GetAllNodes(Me.TreeViewSingleView.Nodes)
                 If tree_node.Name = tree_nodename Then
                     TreeViewSingleView.SelectedNode = tree_node
                     TreeViewSingleView.Focus()
@@ -42,7 +42,7 @@ Partial Public Class FormUICrawlerClient
             If Me.CheckBoxSingleViewRealtime.Checked = True AndAlso current_node.Checked = False Then
                 realtime_count += 1
                 sql_text = "update maindb set realtime = " & Trim(Str(realtime_count)) & " where mainid = '" & SingleViewMainID & "';"
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
                 ExecuteTree_Click()
             End If
         End If
@@ -68,27 +68,27 @@ Partial Public Class FormUICrawlerClient
         Dim selected_statusid As Integer
         Dim selected_life As String
         sql_text = "update " & AppTableName & " set uinum = " & current_xmlid & " where id = 1;"
-        G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+        UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
 
         sql_text = "select * from " & AppTableName & " where id = " & current_xmlid & ";"
-        If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) Then
-            G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
-            G11n.PSQLResult.Read()
-            selected_appid = G11n.PSQLResult("id")
-            selected_appmainid = G11n.PSQLResult("mainid")
-            selected_life = G11n.PSQLResult("life")
-            selected_uikinds = Int(G11n.PSQLResult("kindsid"))
-            selected_uikindsname = G11n.PSQLResult("kinds")
-            selected_uinum = Int(G11n.PSQLResult("uinum"))
-            selected_uitext = G11n.PSQLResult("uitext")
-            selected_checkstatus = G11n.PSQLResult("checkstatus")
-            selected_prvid = G11n.PSQLResult("prvid")
-            selected_accessdate = G11n.PSQLResult("accessdate")
-            selected_createdate = G11n.PSQLResult("createdate")
-            selected_statusid = Int(G11n.PSQLResult("statusid"))
-            selected_md5 = G11n.PSQLResult("md5")
-            selected_jpgdata = G11n.PSQLResult("jpgdata")
-            selected_clickbmpdata = G11n.PSQLResult("clickbmpdata")
+        If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) Then
+            UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+            UICrawlerCommon.PSQLResult.Read()
+            selected_appid = UICrawlerCommon.PSQLResult("id")
+            selected_appmainid = UICrawlerCommon.PSQLResult("mainid")
+            selected_life = UICrawlerCommon.PSQLResult("life")
+            selected_uikinds = Int(UICrawlerCommon.PSQLResult("kindsid"))
+            selected_uikindsname = UICrawlerCommon.PSQLResult("kinds")
+            selected_uinum = Int(UICrawlerCommon.PSQLResult("uinum"))
+            selected_uitext = UICrawlerCommon.PSQLResult("uitext")
+            selected_checkstatus = UICrawlerCommon.PSQLResult("checkstatus")
+            selected_prvid = UICrawlerCommon.PSQLResult("prvid")
+            selected_accessdate = UICrawlerCommon.PSQLResult("accessdate")
+            selected_createdate = UICrawlerCommon.PSQLResult("createdate")
+            selected_statusid = Int(UICrawlerCommon.PSQLResult("statusid"))
+            selected_md5 = UICrawlerCommon.PSQLResult("md5")
+            selected_jpgdata = UICrawlerCommon.PSQLResult("jpgdata")
+            selected_clickbmpdata = UICrawlerCommon.PSQLResult("clickbmpdata")
 
             Me.SingleViewTextBoxID.Text = selected_appid
             Me.SingleViewTextBoxParentID.Text = selected_prvid
@@ -200,19 +200,19 @@ Partial Public Class FormUICrawlerClient
             ' same md5
             If selected_uikinds = 0 Then
                 sql_text = "select id from " & AppTableName & " where kindsid = 0 and md5 = '" & selected_md5 & "' and id <> " & current_xmlid & " order by id;"
-                If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
-                    While (G11n.PSQLResult.Read())
-                        check_id = G11n.PSQLResult("id")
+                If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                    While (UICrawlerCommon.PSQLResult.Read())
+                        check_id = UICrawlerCommon.PSQLResult("id")
 
                         Me.SingleViewListBoxSameID.Items.Add(check_id)
                     End While
                 End If
                 sql_text = "select id from " & AppTableName & " where kindsid = 0 and md5 = '" & selected_md5 & "' order by id;"
-                If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
-                    G11n.PSQLResult.Read()
-                    selected_id = G11n.PSQLResult("id")
+                If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                    UICrawlerCommon.PSQLResult.Read()
+                    selected_id = UICrawlerCommon.PSQLResult("id")
                     If selected_id = "0" Then
                         selected_id = "1"
                     End If
@@ -221,20 +221,20 @@ Partial Public Class FormUICrawlerClient
 
             ''''''''''' main table ''''''''''
             sql_text = "select * from maindb where mainid = " & selected_appmainid & ";"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
                 Dim selected_mainid, selected_rootid, selected_appname, selected_memo As String
                 Dim selected_machinename, selected_ftporlocal, selected_mainapppath, selected_jpg_path, selected_bmp_path As String
                 Dim selected_total_path As Integer
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
-                G11n.PSQLResult.Read()
-                selected_mainid = G11n.PSQLResult("mainid")
-                selected_rootid = G11n.PSQLResult("rootid")
-                selected_prvid = G11n.PSQLResult("prvid")
-                selected_appname = G11n.PSQLResult("mainappname")
-                selected_memo = G11n.PSQLResult("memo")
-                selected_machinename = G11n.PSQLResult("machinename")
-                selected_ftporlocal = G11n.PSQLResult("ftporlocal")
-                selected_mainapppath = G11n.PSQLResult("mainapppath")
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                UICrawlerCommon.PSQLResult.Read()
+                selected_mainid = UICrawlerCommon.PSQLResult("mainid")
+                selected_rootid = UICrawlerCommon.PSQLResult("rootid")
+                selected_prvid = UICrawlerCommon.PSQLResult("prvid")
+                selected_appname = UICrawlerCommon.PSQLResult("mainappname")
+                selected_memo = UICrawlerCommon.PSQLResult("memo")
+                selected_machinename = UICrawlerCommon.PSQLResult("machinename")
+                selected_ftporlocal = UICrawlerCommon.PSQLResult("ftporlocal")
+                selected_mainapppath = UICrawlerCommon.PSQLResult("mainapppath")
                 selected_mainapppath = Trim(selected_mainapppath)
                 If selected_ftporlocal = "ftp" Then
                     selected_total_path = selected_mainapppath.LastIndexOf("\"c)
@@ -250,13 +250,13 @@ Partial Public Class FormUICrawlerClient
                 Me.SingleViewTextBoxAppPath.Text = selected_mainapppath
                 If selected_uikinds = 0 Or selected_uikinds = 99 Then
                     selected_jpg_path = ".\selectedui.jpg"
-                    G11n.base64_decord(selected_jpgdata, selected_jpg_path)
+                    UICrawlerCommon.base64_decord(selected_jpgdata, selected_jpg_path)
                     Me.PictureBoxSingleView.SizeMode = PictureBoxSizeMode.Zoom
                     Me.PictureBoxSingleView.ImageLocation = selected_jpg_path
                 End If
                 If selected_uikinds = 14 Then
                     selected_bmp_path = ".\selectedclickbmp.bmp"
-                    G11n.base64_decord(selected_clickbmpdata, selected_bmp_path)
+                    UICrawlerCommon.base64_decord(selected_clickbmpdata, selected_bmp_path)
                     Me.PictureBoxSingleView.SizeMode = PictureBoxSizeMode.Zoom
                     Me.PictureBoxSingleView.ImageLocation = selected_bmp_path
                 End If
@@ -296,11 +296,11 @@ Partial Public Class FormUICrawlerClient
         Reloading = True
         If SingleViewMainID <> "0" Then
             sql_text = "select * from maindb where mainid = " & SingleViewMainID & " and statusid <> 99;"
-            If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
-                G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
-                G11n.PSQLResult.Read()
+            If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, sql_text) = True Then
+                UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, sql_text)
+                UICrawlerCommon.PSQLResult.Read()
                 AppTableName = PRE_AppTableName & SingleViewMainID
-                appname = G11n.PSQLResult("mainappname")
+                appname = UICrawlerCommon.PSQLResult("mainappname")
                 reload_cond = ""
                 If CheckBoxSingleViewViewParentOnly.Checked = True Then
                     reload_cond = reload_cond & "select * from " & AppTableName & " aaa where ((select count(*) from " & AppTableName & " bbb where aaa.id = bbb.prvid)>0) or aaa.kindsid = 0 order by id;"
@@ -308,29 +308,29 @@ Partial Public Class FormUICrawlerClient
                     reload_cond = reload_cond & "select * from " & AppTableName & " order by id;"
                 End If
 
-                If G11n.PSQLExistRecord(Logininfo, Logininfo.UserId, reload_cond) = True Then
+                If UICrawlerCommon.PSQLExistRecord(Logininfo, Logininfo.UserId, reload_cond) = True Then
                     Cursor.Current = Cursors.WaitCursor
                     TreeViewSingleView.Enabled = False
                     TreeViewSingleView.BeginUpdate()
                     TreeViewSingleView.Nodes.Clear()
-                    G11n.PSQLConnectExecute(Logininfo, Logininfo.UserId, reload_cond)
-                    G11n.PSQLResult.Read()
+                    UICrawlerCommon.PSQLConnectExecute(Logininfo, Logininfo.UserId, reload_cond)
+                    UICrawlerCommon.PSQLResult.Read()
                     ''''''''''''''''' make root node '''''''''''
-                    id = G11n.PSQLResult("id")
-                    life = G11n.PSQLResult("life")
-                    uikinds = Int(G11n.PSQLResult("kindsid"))
-                    uikindsname = G11n.PSQLResult("kinds")
-                    uitext = G11n.PSQLResult("uitext")
-                    uinum = G11n.PSQLResult("uinum")
-                    checkstatus = G11n.PSQLResult("checkstatus")
-                    prvid = G11n.PSQLResult("prvid")
-                    accessdate = G11n.PSQLResult("accessdate")
-                    createdate = G11n.PSQLResult("createdate")
-                    statusid = Int(G11n.PSQLResult("statusid"))
-                    md5 = G11n.PSQLResult("md5")
-                    jpgdata = G11n.PSQLResult("jpgdata")
+                    id = UICrawlerCommon.PSQLResult("id")
+                    life = UICrawlerCommon.PSQLResult("life")
+                    uikinds = Int(UICrawlerCommon.PSQLResult("kindsid"))
+                    uikindsname = UICrawlerCommon.PSQLResult("kinds")
+                    uitext = UICrawlerCommon.PSQLResult("uitext")
+                    uinum = UICrawlerCommon.PSQLResult("uinum")
+                    checkstatus = UICrawlerCommon.PSQLResult("checkstatus")
+                    prvid = UICrawlerCommon.PSQLResult("prvid")
+                    accessdate = UICrawlerCommon.PSQLResult("accessdate")
+                    createdate = UICrawlerCommon.PSQLResult("createdate")
+                    statusid = Int(UICrawlerCommon.PSQLResult("statusid"))
+                    md5 = UICrawlerCommon.PSQLResult("md5")
+                    jpgdata = UICrawlerCommon.PSQLResult("jpgdata")
                     If uikinds = 99 Then
-                        root_node = TreeViewSingleView.Nodes.Add(id, uitext, G11n.UIKinds_search("TITLE"), G11n.UIKinds_search("TITLE"))
+                        root_node = TreeViewSingleView.Nodes.Add(id, uitext, UICrawlerCommon.UIKinds_search("TITLE"), UICrawlerCommon.UIKinds_search("TITLE"))
                         SingleViewCurrentNodeName = uinum
                     Else
                         root_node = TreeViewSingleView.Nodes.Add(id, uitext, uikinds, uikinds)
@@ -344,21 +344,21 @@ Partial Public Class FormUICrawlerClient
                     last_node = root_node
                     prvid = ""
                     ''''''''''''''''' make other node '''''''''''
-                    While (G11n.PSQLResult.Read())
-                        id = Int(G11n.PSQLResult("id"))
-                        life = Int(G11n.PSQLResult("life"))
-                        uikinds = Int(G11n.PSQLResult("kindsid"))
-                        uikindsname = G11n.PSQLResult("kinds")
-                        uitext = G11n.PSQLResult("uitext")
-                        checkstatus = G11n.PSQLResult("checkstatus")
-                        prvid = Int(G11n.PSQLResult("prvid"))
-                        accessdate = G11n.PSQLResult("accessdate")
-                        createdate = G11n.PSQLResult("createdate")
-                        statusid = Int(G11n.PSQLResult("statusid"))
-                        md5 = G11n.PSQLResult("md5")
-                        jpgdata = G11n.PSQLResult("jpgdata")
+                    While (UICrawlerCommon.PSQLResult.Read())
+                        id = Int(UICrawlerCommon.PSQLResult("id"))
+                        life = Int(UICrawlerCommon.PSQLResult("life"))
+                        uikinds = Int(UICrawlerCommon.PSQLResult("kindsid"))
+                        uikindsname = UICrawlerCommon.PSQLResult("kinds")
+                        uitext = UICrawlerCommon.PSQLResult("uitext")
+                        checkstatus = UICrawlerCommon.PSQLResult("checkstatus")
+                        prvid = Int(UICrawlerCommon.PSQLResult("prvid"))
+                        accessdate = UICrawlerCommon.PSQLResult("accessdate")
+                        createdate = UICrawlerCommon.PSQLResult("createdate")
+                        statusid = Int(UICrawlerCommon.PSQLResult("statusid"))
+                        md5 = UICrawlerCommon.PSQLResult("md5")
+                        jpgdata = UICrawlerCommon.PSQLResult("jpgdata")
                         If uikinds <> 99 Then
-                            For Each tree_node In G11n.GetAllNodes(Me.TreeViewSingleView.Nodes)
+                            For Each tree_node In UICrawlerCommon.GetAllNodes(Me.TreeViewSingleView.Nodes)
                                 If tree_node.Name = prvid Then
                                     matchnode_flg = True
                                     root_node = tree_node
@@ -389,7 +389,7 @@ Partial Public Class FormUICrawlerClient
             End If
         End If
         If SingleViewCurrentNodeName <> "" Then
-            For Each tree_node In G11n.GetAllNodes(Me.TreeViewSingleView.Nodes)
+            For Each tree_node In UICrawlerCommon.GetAllNodes(Me.TreeViewSingleView.Nodes)
                 If tree_node.Name = SingleViewCurrentNodeName Then
                     TreeViewSingleView.SelectedNode = tree_node
                     TreeViewSingleView.SelectedNode.Expand()
@@ -437,7 +437,7 @@ Partial Public Class FormUICrawlerClient
         ' ListBoxの選択が変わったとき
         Dim tree_node As TreeNode
         ' TreeView内の全てのTreeNodeを順にみて、
-        For Each tree_node In G11n.GetAllNodes(Me.TreeViewSingleView.Nodes)
+        For Each tree_node In UICrawlerCommon.GetAllNodes(Me.TreeViewSingleView.Nodes)
             If tree_node.Name = SingleViewListBoxSameID.SelectedItem Then
                 Dim selectedNode As TreeNode = tree_node
                 ' 選択されたTreeNodeの親をすべて開く

@@ -55,7 +55,7 @@ Public Class UICrawlerClientLoginForm
             DBHostp = TextBoxDataStorePortNumber.Text
             DBhostu_c = UsernameTextBox.Text
             DBHostl = PasswordTextBox.Text
-            DBHostl_ENC = G11n.EncryptMD5(DBHostl)
+            DBHostl_ENC = UICrawlerCommon.EncryptMD5(DBHostl)
 
             FormUICrawlerClient.Logininfo.ServerAddress = DBHosta
             FormUICrawlerClient.Logininfo.ServerPort = DBHostp
@@ -67,25 +67,25 @@ Public Class UICrawlerClientLoginForm
             Dim sql As String
 
             sql = "SELECT * FROM userinfo WHERE username = '" + Replace(FormUICrawlerClient.Logininfo.UserId, "'", "''") + "';"
-            If G11n.PSQLExistTable(FormUICrawlerClient.Logininfo, FormUICrawlerClient.Logininfo.UserId, sql) Then
+            If UICrawlerCommon.PSQLExistTable(FormUICrawlerClient.Logininfo, FormUICrawlerClient.Logininfo.UserId, sql) Then
 
                 'PASSWORD ENC
-                EMU = G11n.EncryptString(DBHostl, FormUICrawlerClient.public_key)
+                EMU = UICrawlerCommon.EncryptString(DBHostl, FormUICrawlerClient.public_key)
 
                 ' SAVE Login (Local reg)
                 FormUICrawlerClient.UserPassword_enc = EMU
-                G11n.Reg_Write("Software\UIC\Info", "0", "Login")
-                G11n.Reg_Write("Software\UIC\Info", "4", DBHosta)
-                G11n.Reg_Write("Software\UIC\Info", "5", DBHostp)
-                G11n.Reg_Write("Software\UIC\Info", "6", DBhostu_c)
-                G11n.Reg_Write("Software\UIC\Info", "7", EMU)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "0", "Login")
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "4", DBHosta)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "5", DBHostp)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "6", DBhostu_c)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "7", EMU)
 
                 'save Login (SAVE Reg)
-                G11n.Reg_Write("Software\UIC\Save", "0", "Save")
-                G11n.Reg_Write("Software\UIC\Save", "4", DBHosta)
-                G11n.Reg_Write("Software\UIC\Save", "5", DBHostp)
-                G11n.Reg_Write("Software\UIC\Save", "6", DBhostu_c)
-                G11n.Reg_Write("Software\UIC\Save", "7", EMU)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "0", "Save")
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "4", DBHosta)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "5", DBHostp)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "6", DBhostu_c)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "7", EMU)
 
                 ' left information
                 FormUICrawlerClient.Enabled = True
@@ -120,7 +120,7 @@ Public Class UICrawlerClientLoginForm
 
             '' CHECK license
             Dim LIC As String
-            LIC = G11n.Reg_Read("Software\UIC\Regist", "1")
+            LIC = UICrawlerCommon.Reg_Read("Software\UIC\Regist", "1")
 
             'Check Freemode
             If LIC = "Beta" Then
@@ -160,20 +160,20 @@ Public Class UICrawlerClientLoginForm
     End Sub
 
     Private Sub OreUILoginForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim pr0 As String = G11n.Reg_Read("Software\UIC\Save", "0")
+        Dim pr0 As String = UICrawlerCommon.Reg_Read("Software\UIC\Save", "0")
         If (pr0 = "Save") Then
             Dim pr1, SAVEPASS, DBHosta, DBHostp, USERNAME_N, PASSCC As String
 
-            pr1 = G11n.Reg_Read("Software\UIC\Save", "1")
-            SAVEPASS = G11n.Reg_Read("Software\UIC\Save", "2")
-            PASSCC = G11n.Reg_Read("Software\UIC\Save", "3")
-            DBHosta = G11n.Reg_Read("Software\UIC\Save", "4")
-            DBHostp = G11n.Reg_Read("Software\UIC\Save", "5")
-            USERNAME_N = G11n.Reg_Read("Software\UIC\Save", "6")
+            pr1 = UICrawlerCommon.Reg_Read("Software\UIC\Save", "1")
+            SAVEPASS = UICrawlerCommon.Reg_Read("Software\UIC\Save", "2")
+            PASSCC = UICrawlerCommon.Reg_Read("Software\UIC\Save", "3")
+            DBHosta = UICrawlerCommon.Reg_Read("Software\UIC\Save", "4")
+            DBHostp = UICrawlerCommon.Reg_Read("Software\UIC\Save", "5")
+            USERNAME_N = UICrawlerCommon.Reg_Read("Software\UIC\Save", "6")
 
-            Dim SS As String = G11n.Reg_Read("Software\UIC\Save", "7")
+            Dim SS As String = UICrawlerCommon.Reg_Read("Software\UIC\Save", "7")
 
-            Dim RRRR As String = G11n.DecryptString(SS, FormUICrawlerClient.public_key)
+            Dim RRRR As String = UICrawlerCommon.DecryptString(SS, FormUICrawlerClient.public_key)
 
             TextBoxDataStoreServerName.Text = DBHosta
             TextBoxDataStorePortNumber.Text = DBHostp

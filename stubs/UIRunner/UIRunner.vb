@@ -8,7 +8,7 @@
 ' The application file (its path is the line after ##STARTHEADER## in steps.uir):
 '   one line per window title or control, four fields separated by |  (no | inside a field)
 '     KIND|ENABLED|TEXT|OPENS
-'   KIND     a kind name from G11n.UIkinds_str: TITLE, BTN, LIST, TAB, MENU, EDIT, STATIC, ...
+'   KIND     a kind name from UICrawlerCommon.UIkinds_str: TITLE, BTN, LIST, TAB, MENU, EDIT, STATIC, ...
 '   ENABLED  1 or 0
 '   TEXT     its text, on one line
 '   OPENS    optional: the title of the window that a click on it opens

@@ -55,7 +55,7 @@ Module Steps
     End Sub
 
     Public Sub DropUser(name As String)
-        If G11n.PSQL IsNot Nothing Then G11n.PSQL.Close()
+        If UICrawlerCommon.PSQL IsNot Nothing Then UICrawlerCommon.PSQL.Close()
         Try
             Execute("postgres", "delete from userinfomain where username = @p0", name)
         Catch ex As PostgresException

@@ -5,7 +5,7 @@ Public Class StartTests
     <Fact>
     Public Sub ASavedLoginReconnectsTheNextClientAndListsTheJobs()
         Dim first = LoggedInClient()
-        G11n.PSQL.Close()
+        UICrawlerCommon.PSQL.Close()
         Dim another As New FormUICrawlerClient()
         Assert.Null(MessageBoxOf(Sub() another.Show()))
         Assert.True(another.Enabled)

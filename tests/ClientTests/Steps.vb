@@ -10,7 +10,7 @@ Module Steps
 
     ' The user's role and database, made anew from user.sql.
     Public Sub MakeUser()
-        If G11n.PSQL IsNot Nothing Then G11n.PSQL.Close()
+        If UICrawlerCommon.PSQL IsNot Nothing Then UICrawlerCommon.PSQL.Close()
         Execute("postgres", "drop database if exists " & User & " with (force)")
         Execute("postgres", "drop role if exists " & User)
         Execute("postgres", "create role " & User & " login password '" & Password & "'")

@@ -17,7 +17,7 @@ Public Class UserInformationTests
         Assert.Equal(refused, change("longenough", "different"))
         Assert.Equal("Information: Password was not chenged.", change(Password, Password))
         Assert.Equal("Information: If you change your password, you have to login again.", change("longenough", "longenough"))
-        Assert.Equal(G11n.EncryptString("longenough", client.public_key) & " 1", Execute(User, "select concat_ws(' ', userpassword, updatestatus) from userinfo"))
+        Assert.Equal(UICrawlerCommon.EncryptString("longenough", client.public_key) & " 1", Execute(User, "select concat_ws(' ', userpassword, updatestatus) from userinfo"))
         Assert.True(client.IsDisposed)
     End Sub
 

@@ -7,7 +7,7 @@ Imports System.IO
 Imports System.Security.Cryptography
 Imports System.Text
 
-Public Class G11n
+Public Class UICrawlerCommon
     Public Shared Function UIKinds_search(ByVal UIKinds_str_temp As String) As Integer
         Try
             Dim i As Integer
@@ -138,7 +138,7 @@ Public Class G11n
                 LoginInfo_Current.UserId = LoginInfo_temp.UserId AndAlso _
                 LoginInfo_Current.UserPassword = LoginInfo_temp.UserPassword AndAlso _
                 UserDB_Current = UserDB_temp AndAlso _
-                G11n.PSQL.State = ConnectionState.Open Then
+                UICrawlerCommon.PSQL.State = ConnectionState.Open Then
 
                 PSQL_Test = True
 
@@ -161,7 +161,7 @@ Public Class G11n
             Else
 
                 'ログインされていない時、一度データベースの状態が開いている時閉じる。
-                If G11n.PSQL IsNot Nothing Then G11n.PSQL.Close()
+                If UICrawlerCommon.PSQL IsNot Nothing Then UICrawlerCommon.PSQL.Close()
 
                 '新たにログインされていない時、データベースを操作する。
                 PSQLConnect_info = "server=" + LoginInfo_temp.ServerAddress + _
@@ -170,11 +170,11 @@ Public Class G11n
                      ";user id=" + LoginInfo_temp.UserId + _
                      ";password=" + LoginInfo_temp.UserPassword
 
-                G11n.PSQL = New NpgsqlConnection(PSQLConnect_info)
-                G11n.PSQL.Open()
+                UICrawlerCommon.PSQL = New NpgsqlConnection(PSQLConnect_info)
+                UICrawlerCommon.PSQL.Open()
 
                 'データベースが開かれていることを、判定。
-                If G11n.PSQL.State = ConnectionState.Open Then
+                If UICrawlerCommon.PSQL.State = ConnectionState.Open Then
                     PSQL_Test = True
 
                     'ログイン情報の確保。
@@ -200,15 +200,15 @@ Public Class G11n
     Public Shared Function PSQL_Execute(ByVal SQL_Command As String) As Boolean
         Try
             'Set the Postgres Command.
-            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, G11n.PSQL)
+            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, UICrawlerCommon.PSQL)
 
             'Execute the SQL Command
-            If G11n.PSQLResult IsNot Nothing Then
-                If Not G11n.PSQLResult.IsClosed Then
-                    G11n.PSQLResult.Close()
+            If UICrawlerCommon.PSQLResult IsNot Nothing Then
+                If Not UICrawlerCommon.PSQLResult.IsClosed Then
+                    UICrawlerCommon.PSQLResult.Close()
                 End If
             End If
-            G11n.PSQLResult = PSQLCmd.ExecuteReader()
+            UICrawlerCommon.PSQLResult = PSQLCmd.ExecuteReader()
 
             PSQL_Execute = True
 
@@ -258,15 +258,15 @@ Public Class G11n
             PSQLConnect(LoginInfo_temp, UserDB_temp)
 
             'Set the Postgres Command.
-            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, G11n.PSQL)
+            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, UICrawlerCommon.PSQL)
 
             'Execute the SQL Command
-            If G11n.PSQLResult IsNot Nothing Then
-                If Not G11n.PSQLResult.IsClosed Then
-                    G11n.PSQLResult.Close()
+            If UICrawlerCommon.PSQLResult IsNot Nothing Then
+                If Not UICrawlerCommon.PSQLResult.IsClosed Then
+                    UICrawlerCommon.PSQLResult.Close()
                 End If
             End If
-            G11n.PSQLResult = PSQLCmd.ExecuteReader()
+            UICrawlerCommon.PSQLResult = PSQLCmd.ExecuteReader()
 
             PSQLExistTable = True
 
@@ -282,17 +282,17 @@ Public Class G11n
             PSQLConnect(LoginInfo_temp, UserDB_temp)
 
             'Set the Postgres Command.
-            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, G11n.PSQL)
+            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, UICrawlerCommon.PSQL)
 
             'Execute the SQL Command
-            If G11n.PSQLResult IsNot Nothing Then
-                If Not G11n.PSQLResult.IsClosed Then
-                    G11n.PSQLResult.Close()
+            If UICrawlerCommon.PSQLResult IsNot Nothing Then
+                If Not UICrawlerCommon.PSQLResult.IsClosed Then
+                    UICrawlerCommon.PSQLResult.Close()
                 End If
             End If
-            G11n.PSQLResult = PSQLCmd.ExecuteReader()
+            UICrawlerCommon.PSQLResult = PSQLCmd.ExecuteReader()
 
-            PSQLExistRecord = G11n.PSQLResult.Read()
+            PSQLExistRecord = UICrawlerCommon.PSQLResult.Read()
 
         Catch ex As Exception
             AddErrorLog("PSQLExistRecord")
@@ -306,15 +306,15 @@ Public Class G11n
             PSQLConnect(LoginInfo_temp, UserDB_temp)
 
             'Set the Postgres Command.
-            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, G11n.PSQL)
+            Dim PSQLCmd As New NpgsqlCommand(SQL_Command, UICrawlerCommon.PSQL)
 
             'Execute the SQL Command
-            If G11n.PSQLResult IsNot Nothing Then
-                If Not G11n.PSQLResult.IsClosed Then
-                    G11n.PSQLResult.Close()
+            If UICrawlerCommon.PSQLResult IsNot Nothing Then
+                If Not UICrawlerCommon.PSQLResult.IsClosed Then
+                    UICrawlerCommon.PSQLResult.Close()
                 End If
             End If
-            G11n.PSQLResult = PSQLCmd.ExecuteReader()
+            UICrawlerCommon.PSQLResult = PSQLCmd.ExecuteReader()
             PSQLConnectExecute = True
 
         Catch ex As Exception
