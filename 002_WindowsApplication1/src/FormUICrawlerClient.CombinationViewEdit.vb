@@ -61,7 +61,7 @@ Partial Public Class FormUICrawlerClient
     Private Sub TabPageCombinationView_Enter(sender As Object, e As EventArgs) Handles TabPageCombinationView.Enter
         TimerExecute.Enabled = True
 
-        EexcuteDBList()
+        ExecuteDBList()
 
         ' AllMainAppKey is keyed by main id. If the stored id is not a key, the combo box ends up
         ' with empty text, and "0" then marks that no run is selected.
@@ -432,10 +432,10 @@ Partial Public Class FormUICrawlerClient
                 Dim sql_prvid As String = CStr(PSQLResult("prvid"))
                 Dim sql_mainappname As String = CStr(PSQLResult("mainappname"))
                 Dim sql_memo As String = CStr(PSQLResult("memo"))
-                Dim sql_computername As String = CStr(PSQLResult("machinename"))
+                Dim sql_machinename As String = CStr(PSQLResult("machinename"))
                 Dim sql_statusid As String = Int(PSQLResult("statusid"))
-                Dim sql_otpormobile As String = CStr(PSQLResult("ftporlocal"))
-                Dim sql_otpormobilepath As String = CStr(PSQLResult("mainapppath"))
+                Dim sql_ftporlocal As String = CStr(PSQLResult("ftporlocal"))
+                Dim sql_mainapppath As String = CStr(PSQLResult("mainapppath"))
 
                 Dim sql_waitexecute As String = CStr(PSQLResult("waitexecute"))
                 Dim sql_waitclick As String = CStr(PSQLResult("waitclick"))
@@ -465,7 +465,7 @@ Partial Public Class FormUICrawlerClient
                 sql_statusid = "0"
                 ' Quotes in the path are doubled here, so it is inserted without a second Replace
                 ' below.
-                sql_otpormobilepath = Trim(Replace(sql_otpormobilepath, "'", "''"))
+                sql_mainapppath = Trim(Replace(sql_mainapppath, "'", "''"))
                 sql_lifelimit = "1"
                 sql_roopnumber = "1"
                 sql_roopcount = "0"
@@ -480,12 +480,12 @@ Partial Public Class FormUICrawlerClient
                 sqlstr = sqlstr & " '" & sql_prvid & "',"
                 sqlstr = sqlstr & " '" & Replace(sql_mainappname, "'", "''") & "',"
                 sqlstr = sqlstr & " '" & Replace(sql_memo, "'", "''") & "',"
-                sqlstr = sqlstr & " '" & Replace(sql_computername, "'", "''") & "',"
+                sqlstr = sqlstr & " '" & Replace(sql_machinename, "'", "''") & "',"
                 sqlstr = sqlstr & " '" & Replace(l_machinename, "'", "''") & "',"
                 sqlstr = sqlstr & " " & sql_statusid & ","
-                sqlstr = sqlstr & " '" & Replace(sql_otpormobile, "'", "''") & "',"
+                sqlstr = sqlstr & " '" & Replace(sql_ftporlocal, "'", "''") & "',"
 
-                sqlstr = sqlstr & " '" & sql_otpormobilepath & "',"
+                sqlstr = sqlstr & " '" & sql_mainapppath & "',"
                 ' These columns are inserted unquoted, so the source row must hold numbers in
                 ' them.
                 sqlstr = sqlstr & " " & sql_waitexecute & ","
@@ -556,7 +556,7 @@ Partial Public Class FormUICrawlerClient
         ' Items read "mainid:name"; the text before the first colon is the id, e.g. "12:App" gives
         ' "12". An item without a colon makes Substring throw.
         Dim s As String = ComboBoxCombinationViewApplicationName.SelectedItem.ToString()
-        Dim k As String = CStr(s.IndexOf(":"c))
+        Dim k As Integer = s.IndexOf(":"c)
         CombinationViewMainID = Trim(s.Substring(0, k))
         Combination_ReloadTree()
     End Sub

@@ -4,57 +4,52 @@ Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
     Private Sub TreeViewCombinationView_AfterSelect(sender As Object, e As TreeViewEventArgs) Handles TreeViewCombinationView.AfterSelect
-        Dim waitexecute As String
         Dim i As Integer
         Dim current_mainid As String
-        Dim strsql As String
-        Dim prvid As String
-        Dim uikind As String
-        Dim parentid As String
-        Dim path As String
+        Dim jpgdata As String
         Dim showtime As String
 
         showtime = "1"
-        Dim sss, A, B, C, D, E2, F, G, H, I2, J, K, L, M, N, O, P, Q, R, S, T, U, V, W, X, Y, Z, ba, bb, bc As String
+        Dim sql, mainid, picturepath, accessdate, clickui, createdate, duplicateui, enableui, ftporlocal, hide, lifelimit, machinename, mainappname, mainapppath, rootid, memo, othersettings, prvid, roopcount, roopnumber, statusid, username, waitclick, waitexecute As String
         ' The selected node's Name (its mainid) is kept so Combination_ReloadTree can select the
         ' same node again after rebuilding.
-        CombinationViewCurrentNode = Me.TreeViewCombinationView.SelectedNode.Name
+        CombinationViewCurrentNodeName = Me.TreeViewCombinationView.SelectedNode.Name
         CurrentNode = e.Node
         current_mainid = CurrentNode.Name
         Dim current_TableName As String
         ' The per-run table name is the prefix followed by the mainid. For example, prefix "tbl_"
         ' with mainid 7 gives tbl_7.
         current_TableName = PRE_AppTableName + current_mainid
-        sss = "select * from maindb where mainid = " + current_mainid + ";"
+        sql = "select * from maindb where mainid = " + current_mainid + ";"
         ' Checking that the row exists first ensures the Read below lands on a row. Only the first
         ' row is used.
-        If PSQLExistRecord(Logininfo, Logininfo.UserId, sss) Then
-            PSQLConnectExecute(Logininfo, Logininfo.UserId, sss)
+        If PSQLExistRecord(Logininfo, Logininfo.UserId, sql) Then
+            PSQLConnectExecute(Logininfo, Logininfo.UserId, sql)
             PSQLResult.Read()
             ' Every column read here must be non-null, because CStr of a database null raises an
             ' exception. Int drops any fraction from statusid, so a numeric 2.0 becomes "2" and
             ' matches the Select Case strings below.
-            A = CStr(PSQLResult("mainid")) : S = CStr(PSQLResult("rootid")) : V = CStr(PSQLResult("prvid")) : Q = CStr(PSQLResult("mainappname")) : T = CStr(PSQLResult("memo")) : P = CStr(PSQLResult("machinename")) : Z = CStr(PSQLResult("username")) : Y = CStr(Int(PSQLResult("statusid"))) : M = CStr(PSQLResult("ftporlocal")) : R = CStr(PSQLResult("mainapppath")) : bc = CStr(PSQLResult("waitexecute")) : bb = CStr(PSQLResult("waitclick")) : O = CStr(PSQLResult("lifelimit")) : X = CStr(PSQLResult("roopnumber")) : W = CStr(PSQLResult("roopcount")) : N = CStr(PSQLResult("hide")) : L = CStr(PSQLResult("enableui")) : I2 = CStr(PSQLResult("clickui")) : K = CStr(PSQLResult("duplicateui")) : U = CStr(PSQLResult("othersettings")) : H = CStr(PSQLResult("accessdate")) : J = CStr(PSQLResult("createdate"))
-            R = Trim(R)
+            mainid = CStr(PSQLResult("mainid")) : rootid = CStr(PSQLResult("rootid")) : prvid = CStr(PSQLResult("prvid")) : mainappname = CStr(PSQLResult("mainappname")) : memo = CStr(PSQLResult("memo")) : machinename = CStr(PSQLResult("machinename")) : username = CStr(PSQLResult("username")) : statusid = CStr(Int(PSQLResult("statusid"))) : ftporlocal = CStr(PSQLResult("ftporlocal")) : mainapppath = CStr(PSQLResult("mainapppath")) : waitexecute = CStr(PSQLResult("waitexecute")) : waitclick = CStr(PSQLResult("waitclick")) : lifelimit = CStr(PSQLResult("lifelimit")) : roopnumber = CStr(PSQLResult("roopnumber")) : roopcount = CStr(PSQLResult("roopcount")) : hide = CStr(PSQLResult("hide")) : enableui = CStr(PSQLResult("enableui")) : clickui = CStr(PSQLResult("clickui")) : duplicateui = CStr(PSQLResult("duplicateui")) : othersettings = CStr(PSQLResult("othersettings")) : accessdate = CStr(PSQLResult("accessdate")) : createdate = CStr(PSQLResult("createdate"))
+            mainapppath = Trim(mainapppath)
             ' Option Compare Text makes this match case-insensitive, so "FTP" also counts.
-            If M = "ftp" Then
+            If ftporlocal = "ftp" Then
                 ' For FTP runs only the part after the last backslash is shown. "C:\apps\tool.exe"
                 ' becomes "ftp:tool.exe". With no backslash, i is -1 and the whole trimmed path is
                 ' kept.
-                i = R.LastIndexOf("\"c)
-                R = "ftp:" + Trim(R.Substring(i + 1, R.Length - i - 1))
+                i = mainapppath.LastIndexOf("\"c)
+                mainapppath = "ftp:" + Trim(mainapppath.Substring(i + 1, mainapppath.Length - i - 1))
             End If
-            Me.CombinationViewTextBoxMainID.Text = A
-            Me.CombinationViewTextBoxAppName.Text = Q
-            Me.RichTextBoxCombinationViewMemo.Text = T
-            Me.CombinationViewTextBoxMachineName.Text = P
-            Me.CombinationViewTextBoxLocation.Text = M
-            Me.CombinationViewTextBoxAppPath.Text = R
+            Me.CombinationViewTextBoxMainID.Text = mainid
+            Me.CombinationViewTextBoxAppName.Text = mainappname
+            Me.RichTextBoxCombinationViewMemo.Text = memo
+            Me.CombinationViewTextBoxMachineName.Text = machinename
+            Me.CombinationViewTextBoxLocation.Text = ftporlocal
+            Me.CombinationViewTextBoxAppPath.Text = mainapppath
             Me.CombinationViewTextBoxID.Text = "-"
-            Me.CombinationViewTextBoxParentID.Text = V
+            Me.CombinationViewTextBoxParentID.Text = prvid
             ' prvid is converted to a number for this comparison, so it must hold a numeric value.
             ' 0 marks a root run.
-            If (V) = 0 Then
+            If (prvid) = 0 Then
                 Me.CombinationViewTextBoxUIKind.Text = "root"
             Else
                 Me.CombinationViewTextBoxUIKind.Text = "branch"
@@ -63,7 +58,7 @@ Partial Public Class FormUICrawlerClient
             Me.CombinationViewTextBoxEditID.Text = "-"
             ' These texts and colours match Combination_Tree_Color. A code not listed here leaves
             ' the previous run's status text and colours in the box.
-            Select Case Y
+            Select Case statusid
                 Case "0"
                     Me.CombinationViewTextBoxStatus.Text = "Not Run"
                     Me.CombinationViewTextBoxStatus.BackColor = Color.White
@@ -97,26 +92,26 @@ Partial Public Class FormUICrawlerClient
                     Me.CombinationViewTextBoxStatus.BackColor = Color.White
                     Me.CombinationViewTextBoxStatus.ForeColor = Color.Red
             End Select
-            Me.CombinationViewTextBoxUpdatedDate.Text = H
-            Me.CombinationViewTextBoxCreatedDate.Text = J
-            Me.CombinationViewRichTextBoxText.Text = Q
+            Me.CombinationViewTextBoxUpdatedDate.Text = accessdate
+            Me.CombinationViewTextBoxCreatedDate.Text = createdate
+            Me.CombinationViewRichTextBoxText.Text = mainappname
             ' This list is emptied on every selection and is not refilled here.
             Me.CombinationViewListBoxSameID.Items.Clear()
             ' A screenshot is looked up only when rootid is not "0". When that lookup is skipped
             ' or finds no row, the previous picture stays on screen.
-            If S <> "0" Then
-                sss = "select * from " + current_TableName + " where id = 1;"
-                If PSQLExistRecord(Logininfo, Logininfo.UserId, sss) Then
-                    PSQLConnectExecute(Logininfo, Logininfo.UserId, sss)
+            If rootid <> "0" Then
+                sql = "select * from " + current_TableName + " where id = 1;"
+                If PSQLExistRecord(Logininfo, Logininfo.UserId, sql) Then
+                    PSQLConnectExecute(Logininfo, Logininfo.UserId, sql)
                     PSQLResult.Read()
                     ' Row id 1 of the run's table holds the screenshot as base64 text in jpgdata.
-                    uikind = CStr(PSQLResult("jpgdata"))
+                    jpgdata = CStr(PSQLResult("jpgdata"))
                     ' The decoded image goes to a fixed file relative to the current directory and
                     ' is overwritten on each selection.
-                    G = ".\selectedui.jpg"
-                    base64_decord(uikind, G)
+                    picturepath = ".\selectedui.jpg"
+                    base64_decord(jpgdata, picturepath)
                     Me.PictureBoxCombinationView.SizeMode = PictureBoxSizeMode.Zoom
-                    Me.PictureBoxCombinationView.ImageLocation = G
+                    Me.PictureBoxCombinationView.ImageLocation = picturepath
                 End If
             End If
         End If
@@ -142,38 +137,23 @@ Partial Public Class FormUICrawlerClient
     ''' </summary>
     Private Sub Combination_ReloadTree()
         Dim strsql As String
-        Dim uikinds As String
         Dim ftporlocal As String
         Dim waitexecute As String
         Dim node As TreeNode
         Dim tn As TreeNode
-        Dim execpath As String
-        Dim i As Integer
         Dim mainapppath As String
         Dim parentid As String
         Dim hide As String
         Dim enableui As String
-        Dim folder_keep As String
-        Dim custompath As String
-        Dim processname As String
         Dim clickui As String
-        Dim logpath As String
         Dim waitclick As String
         Dim lifelimit As String
-        Dim palentid As String
         Dim roopnumber As String
         Dim roopcount As String
         Dim rootid As String
         Dim statusid As String
-        Dim kinds As String
         Dim thisname As String
-        Dim thisid As String
-        Dim picturepath As String
         Dim duplicateui As String
-        Dim execedfile As String
-        Dim registedtime As String
-        Dim waitafter As String
-        Dim inidatapath As String
         Dim mainappname As String
         Dim othersettings As String
         Dim accessdate As String
@@ -296,9 +276,9 @@ Partial Public Class FormUICrawlerClient
         End If
         ' The last selected node is restored by name. This raises AfterSelect again, and nothing
         ' is selected if that mainid is no longer in the tree.
-        If CombinationViewCurrentNode IsNot Nothing Then
+        If CombinationViewCurrentNodeName IsNot Nothing Then
             For Each node In GetAllNodes(Me.TreeViewCombinationView.Nodes)
-                If node.Name = CombinationViewCurrentNode Then
+                If node.Name = CombinationViewCurrentNodeName Then
                     Me.TreeViewCombinationView.SelectedNode = node
                     Me.TreeViewCombinationView.SelectedNode.Expand()
                     Me.TreeViewCombinationView.Focus()

@@ -260,7 +260,7 @@ Partial Public Class FormUICrawlerClient
     ''' filter lists, and finally reapplies the auto-reload setting.
     ''' </summary>
     Private Sub ButtonExecuteReload_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonExecuteReload.Click
-        Call EexcuteDBList()
+        Call ExecuteDBList()
         Call ComboBoxMainMachineName_add()
         Call ComboBoxMainFilterAppName_add()
         Call ComboBoxMainFilterStatus_add()
@@ -292,7 +292,7 @@ Partial Public Class FormUICrawlerClient
 
 
         ' Deletion runs in two passes over the same checked rows. The first pass removes the
-        ' maindb rows, and the second drops each job's own table. EexcuteDBList is only called
+        ' maindb rows, and the second drops each job's own table. ExecuteDBList is only called
         ' after both passes, so the second pass still walks the grid as it stood before the
         ' delete.
         rowstart = 0
@@ -312,7 +312,7 @@ Partial Public Class FormUICrawlerClient
             End If
         Next
 
-        Call EexcuteDBList()
+        Call ExecuteDBList()
         Call CheckBoxAutoReload_Controle()
     End Sub
 
@@ -360,7 +360,7 @@ Partial Public Class FormUICrawlerClient
             End If
 
         Next
-        Call EexcuteDBList()
+        Call ExecuteDBList()
         Call CheckBoxAutoReload_Controle()
     End Sub
 
@@ -377,7 +377,7 @@ Partial Public Class FormUICrawlerClient
             End If
         Next
 
-        Call EexcuteDBList()
+        Call ExecuteDBList()
         Call CheckBoxAutoReload_Controle()
 
     End Sub

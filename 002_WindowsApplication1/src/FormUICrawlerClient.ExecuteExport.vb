@@ -22,7 +22,7 @@ Partial Public Class FormUICrawlerClient
         Next
         ' The list is reloaded after the updates. The timer, which was stopped when a row was
         ' ticked, is then set back to match the auto-reload box.
-        EexcuteDBList()
+        ExecuteDBList()
         CheckBoxAutoReload_Controle()
     End Sub
 
@@ -38,7 +38,7 @@ Partial Public Class FormUICrawlerClient
                 PSQLConnectExecute(Logininfo, Logininfo.UserId, SqlStr)
             End If
         Next
-        EexcuteDBList()
+        ExecuteDBList()
         CheckBoxAutoReload_Controle()
     End Sub
 
@@ -418,7 +418,7 @@ Partial Public Class FormUICrawlerClient
         If TabPageExecute_flag = False Then
             Exit Sub
         End If
-        EexcuteDBList()
+        ExecuteDBList()
     End Sub
 
     Private Sub CheckBoxAutoReload_Controle()
@@ -573,7 +573,6 @@ Partial Public Class FormUICrawlerClient
     Private Sub TabPageMachineList_Enter(ByVal sender As Object, ByVal e As System.EventArgs) Handles TabPageMachineList.Enter
         TimerExecute.Enabled = False
         MachineDBList()
-        FTPMachineName = FTPMachineName
         FileUpload_ShowFolder()
 
     End Sub

@@ -4,7 +4,7 @@ Partial Public Class FormUICrawlerClient
     Inherits System.Windows.Forms.Form
 
 
-    Sub EexcuteDBList()
+    Sub ExecuteDBList()
         Dim uu As Integer
         Dim accessdate As String
         Dim createdate As String
@@ -399,13 +399,13 @@ Partial Public Class FormUICrawlerClient
         ComboBoxMainMachineName_add()
         ComboBoxMainFilterAppName_add()
         ComboBoxMainFilterStatus_add()
-        EexcuteDBList()
+        ExecuteDBList()
 
         CheckBoxAutoReload_Controle()
 
         ComboBoxMainLocation.Items.Clear()
 
-        ' This runs after EexcuteDBList, so the list built on entry used the previous state of the
+        ' This runs after ExecuteDBList, so the list built on entry used the previous state of the
         ' combi box. Unchecking combi does not hide combi jobs if no other location box is
         ' checked, because no location clause is added then.
         If Freemode = True Then

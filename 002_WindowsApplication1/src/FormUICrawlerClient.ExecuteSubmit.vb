@@ -194,7 +194,7 @@ Partial Public Class FormUICrawlerClient
                 sql = "delete from maindb where mainid = " & Trim(Str(NewAppID)) & ";" & sql
             End If
             PSQLConnectExecute(Logininfo, Logininfo.UserId, sql)
-            EexcuteDBList()
+            ExecuteDBList()
             CheckBoxAutoReload_Controle()
             Dim TABLENAME As String
             TABLENAME = PRE_AppTableName & NewAppID_s

@@ -61,7 +61,7 @@ Partial Public Class FormUICrawlerClient
             If UICrawlerCommon.PSQLConnect(Logininfo, Logininfo.UserId) = True Then
                 Me.Enabled = True
 
-                EexcuteDBList()
+                ExecuteDBList()
             Else
                 MessageBox.Show("Connection Failed.", "Login incorrect", MessageBoxButtons.OK, MessageBoxIcon.Warning)
                 UICrawlerClientLoginForm.Show()
@@ -398,7 +398,7 @@ Partial Public Class FormUICrawlerClient
 
         ' The list is reloaded so imported records appear, even when the header was wrong.
         stream.Close()
-        EexcuteDBList()
+        ExecuteDBList()
 
     End Sub
 

@@ -10,18 +10,17 @@ Partial Public Class FormUICrawlerClient
         Dim newid As Integer
         Dim add_id_str As String
         Dim SINGLEVIEW_SCCtrl_TEXT_temp As String
-        Dim SINGLEVIEW_ClickBMP_TEMP, ClickBMP_LINKNAME_base64 As String
+        Dim ClickBMP_LINKNAME_base64 As String
         ClickBMP_LINKNAME_base64 = OpenFileDialogClickBmp.FileName
         ClickBMP_LINKNAME_base64 = base64_encord(ClickBMP_LINKNAME_base64)
         Dim selectNode As TreeNode = TreeViewSingleView.SelectedNode
         If selectNode Is Nothing Then Exit Sub
-        Dim id_str, life_str, kindsid_str, kinds_str, uinum_str, uitext_str, checkstatus_str, childofid_str As String
+        Dim id_str, life_str, kinds_str, uitext_str, checkstatus_str, childofid_str As String
         id_str = selectNode.Name
         Dim searchdb_str As String = "select id from " + AppTableName + " order by id desc;"
         Dim life As Integer
         Dim kindsid As Integer
         Dim uinum As Integer
-        Dim prvid As String
         Dim relation_str As String
 
         If PSQLExistRecord(Logininfo, Logininfo.UserId, searchdb_str) = True Then
@@ -88,13 +87,12 @@ Partial Public Class FormUICrawlerClient
 
         Dim selectNode As TreeNode = TreeViewSingleView.SelectedNode
         If selectNode Is Nothing Then Exit Sub
-        Dim id_str, life_str, kindsid_str, kinds_str, uinum_str, uitext_str, checkstatus_str, childofid_str As String
+        Dim id_str, life_str, kinds_str, uitext_str, checkstatus_str, childofid_str As String
         id_str = selectNode.Name
         Dim searchdb_str As String = "select id from " + AppTableName + " order by id desc;"
         Dim life As Integer
         Dim kindsid As Integer
         Dim uinum As Integer
-        Dim prvid As String
         Dim relation_str As String
         If PSQLExistRecord(Logininfo, Logininfo.UserId, searchdb_str) = True Then
             Call PSQLConnectExecute(Logininfo, Logininfo.UserId, searchdb_str)
@@ -146,7 +144,7 @@ Partial Public Class FormUICrawlerClient
         UIRFilePath_temp = SaveFileDialogExportUIR.FileName
         Dim selectNode As TreeNode = TreeViewSingleView.SelectedNode
         If selectNode Is Nothing Then Exit Sub
-        Dim id_str, life_str, kindsid_str, kinds_str, uinum_str, uitext_str, checkstatus_str, childofid_str As String
+        Dim id_str As String
         id_str = selectNode.Name
         Dim id, life, kindsid, uinum, realtime As Integer
         Dim uitext, clickbmpdata, checkstatus, prvid As String
@@ -252,7 +250,7 @@ Partial Public Class FormUICrawlerClient
         id_temp = 0
         If currentid_temp > 1 Then
             Dim searchdb_str As String
-            Dim id, life, kindsid, uinum As Integer
+            Dim id, kindsid, uinum As Integer
             Dim uitext, clickbmpdata, checkstatus, prvid, realtime As String
 
             searchdb_str = "select * from " + AppTableName + " where id = " + Str(currentid_temp) + ";"

@@ -111,7 +111,7 @@ Partial Public Class FormUICrawlerClient
             Case "TabPageCombinationView"
                 CombinationView_ExecuteButtonFormatting()
             Case "TabPageExecute"
-                EexcuteDBList()
+                ExecuteDBList()
             Case "TabPageFileUpload"
             Case "TabPageUserInformation"
         End Select
@@ -232,9 +232,9 @@ Partial Public Class FormUICrawlerClient
                 CombinationViewButtonExecuteTree.Enabled = True
                 CombinationViewButtonExecuteTree.BackColor = Color.FromKnownColor(KnownColor.Control)
                 CombinationViewButtonExecuteTree.ForeColor = Color.FromKnownColor(KnownColor.ControlText)
-                If Not CombinationViewCurrentNode = "" Then
+                If Not CombinationViewCurrentNodeName = "" Then
                     For Each tn As TreeNode In UICrawlerCommon.GetAllNodes(TreeViewCombinationView.Nodes)
-                        If tn.Name = CombinationViewCurrentNode Then
+                        If tn.Name = CombinationViewCurrentNodeName Then
                             TreeViewCombinationView.SelectedNode = tn
                             TreeViewCombinationView.SelectedNode.Expand()
                             TreeViewCombinationView.Focus()
@@ -279,7 +279,7 @@ Partial Public Class FormUICrawlerClient
         TimerExecute.Enabled = True
         realtime_count = 0
 
-        EexcuteDBList()
+        ExecuteDBList()
         ComboBoxSingleViewApplicationName.SelectedItem = AllMainAppKey(SingleViewMainID)
         If ComboBoxSingleViewApplicationName.Text = "" Then
             TreeViewSingleView.Nodes.Clear()

@@ -126,7 +126,7 @@ Partial Public Class FormUICrawlerClient
     Public DraggingNodeid As String
     Public DraggingMainID As String
     Public SingleViewCurrentNodeName As String
-    Public CombinationViewCurrentNode As String
+    Public CombinationViewCurrentNodeName As String
 
     Public ClickBitmap As String
     Public ClickShortcut As String

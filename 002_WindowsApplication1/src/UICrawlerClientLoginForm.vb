@@ -44,23 +44,23 @@ Public Class UICrawlerClientLoginForm
 
         ' Check and give our user feedback
         If check = True Then
-            Dim DBHosta As String
-            Dim DBHostp As String
-            Dim DBHostl As String
-            Dim DBHostl_ENC As String
-            Dim DBhostu_c As String
-            Dim EMU As String
+            Dim server_address As String
+            Dim server_port As String
+            Dim user_password As String
+            Dim user_password_md5 As String
+            Dim user_name As String
+            Dim user_password_enc As String
 
-            DBHosta = TextBoxDataStoreServerName.Text
-            DBHostp = TextBoxDataStorePortNumber.Text
-            DBhostu_c = UsernameTextBox.Text
-            DBHostl = PasswordTextBox.Text
-            DBHostl_ENC = UICrawlerCommon.EncryptMD5(DBHostl)
+            server_address = TextBoxDataStoreServerName.Text
+            server_port = TextBoxDataStorePortNumber.Text
+            user_name = UsernameTextBox.Text
+            user_password = PasswordTextBox.Text
+            user_password_md5 = UICrawlerCommon.EncryptMD5(user_password)
 
-            FormUICrawlerClient.Logininfo.ServerAddress = DBHosta
-            FormUICrawlerClient.Logininfo.ServerPort = DBHostp
-            FormUICrawlerClient.Logininfo.UserId = DBhostu_c.ToLower
-            FormUICrawlerClient.Logininfo.UserLawPassword = DBHostl
+            FormUICrawlerClient.Logininfo.ServerAddress = server_address
+            FormUICrawlerClient.Logininfo.ServerPort = server_port
+            FormUICrawlerClient.Logininfo.UserId = user_name.ToLower
+            FormUICrawlerClient.Logininfo.UserLawPassword = user_password
             FormUICrawlerClient.Logininfo.UserPassword = FormUICrawlerClient.Logininfo.UserLawPassword
             FormUICrawlerClient.Logininfo_LS = FormUICrawlerClient.Logininfo
 
@@ -70,27 +70,27 @@ Public Class UICrawlerClientLoginForm
             If UICrawlerCommon.PSQLExistTable(FormUICrawlerClient.Logininfo, FormUICrawlerClient.Logininfo.UserId, sql) Then
 
                 'PASSWORD ENC
-                EMU = UICrawlerCommon.EncryptString(DBHostl, FormUICrawlerClient.public_key)
+                user_password_enc = UICrawlerCommon.EncryptString(user_password, FormUICrawlerClient.public_key)
 
                 ' SAVE Login (Local reg)
-                FormUICrawlerClient.UserPassword_enc = EMU
+                FormUICrawlerClient.UserPassword_enc = user_password_enc
                 UICrawlerCommon.Reg_Write("Software\UIC\Info", "0", "Login")
-                UICrawlerCommon.Reg_Write("Software\UIC\Info", "4", DBHosta)
-                UICrawlerCommon.Reg_Write("Software\UIC\Info", "5", DBHostp)
-                UICrawlerCommon.Reg_Write("Software\UIC\Info", "6", DBhostu_c)
-                UICrawlerCommon.Reg_Write("Software\UIC\Info", "7", EMU)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "4", server_address)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "5", server_port)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "6", user_name)
+                UICrawlerCommon.Reg_Write("Software\UIC\Info", "7", user_password_enc)
 
                 'save Login (SAVE Reg)
                 UICrawlerCommon.Reg_Write("Software\UIC\Save", "0", "Save")
-                UICrawlerCommon.Reg_Write("Software\UIC\Save", "4", DBHosta)
-                UICrawlerCommon.Reg_Write("Software\UIC\Save", "5", DBHostp)
-                UICrawlerCommon.Reg_Write("Software\UIC\Save", "6", DBhostu_c)
-                UICrawlerCommon.Reg_Write("Software\UIC\Save", "7", EMU)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "4", server_address)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "5", server_port)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "6", user_name)
+                UICrawlerCommon.Reg_Write("Software\UIC\Save", "7", user_password_enc)
 
                 ' left information
                 FormUICrawlerClient.Enabled = True
-                FormUICrawlerClient.TextBoxUserInformationDataStoreServerAddress.Text = DBHosta
-                FormUICrawlerClient.TextBoxUserInformationDataStoreServerPortNumber.Text = DBHostp
+                FormUICrawlerClient.TextBoxUserInformationDataStoreServerAddress.Text = server_address
+                FormUICrawlerClient.TextBoxUserInformationDataStoreServerPortNumber.Text = server_port
 
                 Dim Networks As New Management.ManagementObjectSearcher("SELECT * FROM Win32_NetworkAdapterConfiguration WHERE MACAddress is not null")
                 Dim Networkcollection As Management.ManagementObjectCollection = Networks.Get
@@ -113,7 +113,7 @@ Public Class UICrawlerClientLoginForm
                 Me.Close()
 
 
-                FormUICrawlerClient.EexcuteDBList()
+                FormUICrawlerClient.ExecuteDBList()
             Else
                 MessageBox.Show("Connection Failed.", "Account Error", MessageBoxButtons.OK, MessageBoxIcon.Exclamation)
             End If
@@ -160,25 +160,25 @@ Public Class UICrawlerClientLoginForm
     End Sub
 
     Private Sub OreUILoginForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
-        Dim pr0 As String = UICrawlerCommon.Reg_Read("Software\UIC\Save", "0")
-        If (pr0 = "Save") Then
-            Dim pr1, SAVEPASS, DBHosta, DBHostp, USERNAME_N, PASSCC As String
+        Dim save_mark As String = UICrawlerCommon.Reg_Read("Software\UIC\Save", "0")
+        If (save_mark = "Save") Then
+            Dim pr1, SAVEPASS, server_address, server_port, user_name, PASSCC As String
 
             pr1 = UICrawlerCommon.Reg_Read("Software\UIC\Save", "1")
             SAVEPASS = UICrawlerCommon.Reg_Read("Software\UIC\Save", "2")
             PASSCC = UICrawlerCommon.Reg_Read("Software\UIC\Save", "3")
-            DBHosta = UICrawlerCommon.Reg_Read("Software\UIC\Save", "4")
-            DBHostp = UICrawlerCommon.Reg_Read("Software\UIC\Save", "5")
-            USERNAME_N = UICrawlerCommon.Reg_Read("Software\UIC\Save", "6")
+            server_address = UICrawlerCommon.Reg_Read("Software\UIC\Save", "4")
+            server_port = UICrawlerCommon.Reg_Read("Software\UIC\Save", "5")
+            user_name = UICrawlerCommon.Reg_Read("Software\UIC\Save", "6")
 
-            Dim SS As String = UICrawlerCommon.Reg_Read("Software\UIC\Save", "7")
+            Dim user_password_enc As String = UICrawlerCommon.Reg_Read("Software\UIC\Save", "7")
 
-            Dim RRRR As String = UICrawlerCommon.DecryptString(SS, FormUICrawlerClient.public_key)
+            Dim user_password As String = UICrawlerCommon.DecryptString(user_password_enc, FormUICrawlerClient.public_key)
 
-            TextBoxDataStoreServerName.Text = DBHosta
-            TextBoxDataStorePortNumber.Text = DBHostp
-            UsernameTextBox.Text = USERNAME_N
-            PasswordTextBox.Text = RRRR
+            TextBoxDataStoreServerName.Text = server_address
+            TextBoxDataStorePortNumber.Text = server_port
+            UsernameTextBox.Text = user_name
+            PasswordTextBox.Text = user_password
         Else
             TextBoxDataStoreServerName.Text = "localhost"
             TextBoxDataStorePortNumber.Text = "5432"

@@ -88,7 +88,7 @@ Public Class UICrawlerCommon
     Public Shared Sub AddErrorLog(ByVal Errorlog_text As String)
         Try
             Dim Errorlog_text_temp = Date.Now.ToString("yyyyMMddHHmmss") + ": " + Errorlog_text
-            Dim myerrowORlog As StreamWriter = New StreamWriter(".\ErrorLog.txt", True, System.Text.Encoding.GetEncoding(65001))
+            Dim myerrowORlog As StreamWriter = New StreamWriter(".\ErrorLog.txt", True, System.Text.Encoding.UTF8)
             myerrowORlog.WriteLine(Errorlog_text_temp)
             myerrowORlog.Close()
             myerrowORlog = Nothing
@@ -514,7 +514,7 @@ Public Class UICrawlerCommon
             Dim pos As Integer = 0
             Dim j As Integer
             For j = 0 To bytes.Length - 1
-                newBytes(pos) = CByte(newBytes(pos) Xor bytes(j))
+                newBytes(pos) = newBytes(pos) Xor bytes(j)
                 pos += 1
                 If pos >= newBytes.Length Then
                     pos = 0
