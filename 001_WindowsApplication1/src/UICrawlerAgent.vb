@@ -239,12 +239,12 @@ Public Class UICrawlerAgent
             Dim adduser As String
             Dim servername As String
             Dim serverport As String
-            Dim postgrelocalpassword As String
+            Dim postgrepath As String
             Dim username As String
             Dim password_lw As String
-            Dim usershortcutname As String
+            Dim sftpbin_prefix As String
             Dim password_temp_e As String
-            Dim testfile As String
+            Dim dos_command_str As String
             Dim addusershortcut
             Dim DeskTopPath As String
             Dim uicshare_path As String
@@ -332,7 +332,7 @@ Public Class UICrawlerAgent
                 username = TextBoxUsername.Text
                 username = username.ToLower
                 password_lw = TextBoxPassword.Text
-                postgrelocalpassword = TextBoxPostgrePath.Text
+                postgrepath = TextBoxPostgrePath.Text
                 uicshare_path = TextBoxUICSharePath.Text
                 If (CheckBoxButtonAddFTPNetShare.Checked = True) Then
                     uicshare_path_issharedtemp = "1"
@@ -347,7 +347,7 @@ Public Class UICrawlerAgent
 
                 LoginInfo.UserPassword = LoginInfo.UserLawPassword
                 LoginInfo_LS = LoginInfo
-                UICrawlerCommon.PostgreSQLPath_root = postgrelocalpassword
+                UICrawlerCommon.PostgreSQLPath_root = postgrepath
                 DataStoreServerAddUser = adduser
 
                 uicshare_path = TextBoxUICSharePath.Text
@@ -362,28 +362,26 @@ Public Class UICrawlerAgent
                 REM -u Set 'username'
                 REM ==============================================
 
-                usershortcutname = """" & SFTPServerBin_Path & "\"
+                sftpbin_prefix = """" & SFTPServerBin_Path & "\"
 
-                testfile = usershortcutname & "ftcadd.exe" & """" & " -u " & LoginInfo.UserId & " -p " & LoginInfo.UserLawPassword & " -d " & """" & taskpath_root & """"
+                dos_command_str = sftpbin_prefix & "ftcadd.exe" & """" & " -u " & LoginInfo.UserId & " -p " & LoginInfo.UserLawPassword & " -d " & """" & taskpath_root & """"
 
-                UICrawlerCommon.Doscmd_execute(testfile)
+                UICrawlerCommon.Doscmd_execute(dos_command_str)
 
                 REM ==============================================
                 REM Simple FTP Server Modify user settings
                 REM -u Set 'username'
                 REM ==============================================
-                testfile = usershortcutname & "ftcmod.exe" & """" & " -u " & LoginInfo.UserId & " -p " & LoginInfo.UserLawPassword & " -d " & """" & taskpath_root & """"
+                dos_command_str = sftpbin_prefix & "ftcmod.exe" & """" & " -u " & LoginInfo.UserId & " -p " & LoginInfo.UserLawPassword & " -d " & """" & taskpath_root & """"
 
-                UICrawlerCommon.Doscmd_execute(testfile)
+                UICrawlerCommon.Doscmd_execute(dos_command_str)
 
                 If Me.CheckBoxButtonAddFTPNetShare.Checked = True Then
-                    testfile = ""
-                    testfile = testfile & "net share uicshare=""" & taskpath_root & """"
-                    UICrawlerCommon.Doscmd_execute(testfile)
+                    dos_command_str = "net share uicshare=""" & taskpath_root & """"
+                    UICrawlerCommon.Doscmd_execute(dos_command_str)
                 Else
-                    testfile = ""
-                    testfile = testfile & "net share uicshare /delete"
-                    UICrawlerCommon.Doscmd_execute(testfile)
+                    dos_command_str = "net share uicshare /delete"
+                    UICrawlerCommon.Doscmd_execute(dos_command_str)
                 End If
 
                 DeskTopPath = Environment.GetFolderPath(Environment.SpecialFolder.DesktopDirectory)
@@ -409,7 +407,7 @@ Public Class UICrawlerAgent
                 UICrawlerCommon.Reg_Write("Software\UICA\Save", "7", password_temp_e)
                 UICrawlerCommon.Reg_Write("Software\UICA\Save", "8", uicshare_path)
                 UICrawlerCommon.Reg_Write("Software\UICA\Save", "9", uicshare_path_issharedtemp)
-                UICrawlerCommon.Reg_Write("Software\UICA\Save", "11", postgrelocalpassword)
+                UICrawlerCommon.Reg_Write("Software\UICA\Save", "11", postgrepath)
                 UICrawlerCommon.Reg_Write("Software\UICA\Save", "12", adduser)
 
                 If (adduser = 1) Then
@@ -791,7 +789,6 @@ Public Class UICrawlerAgent
 
         Dim md5_temp As String
 
-        Dim processlist() As Process = Process.GetProcesses()
 
         Dim UIReadFile As System.IO.StreamReader
         Dim resultline_temp As String
@@ -1068,7 +1065,7 @@ Public Class UICrawlerAgent
         Dim UICLICENSE_temp As String
         Dim uicshare_path_temp As String
         Dim uicshare_path_issharedtemp As String
-        Dim postgrelocalpassword_temp As String
+        Dim postgrepath_temp As String
         Dim datastoreserver_adduser_temp As String
         Dim password_postgres_temp As String
 
@@ -1083,7 +1080,7 @@ Public Class UICrawlerAgent
             LocalPassword_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "7")
             uicshare_path_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "8")
             uicshare_path_issharedtemp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "9")
-            postgrelocalpassword_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "11")
+            postgrepath_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "11")
             datastoreserver_adduser_temp = UICrawlerCommon.Reg_Read("Software\UICA\Save", "12")
 
             password_postgres_temp = UICrawlerCommon.DecryptString(LocalPassword_temp, public_key)
@@ -1097,7 +1094,7 @@ Public Class UICrawlerAgent
             LocalPassword_temp = ""
             uicshare_path_temp = "C:\UICShare"
             uicshare_path_issharedtemp = "0"
-            postgrelocalpassword_temp = "C:\Program Files\PostgreSQL\9.4\bin"
+            postgrepath_temp = "C:\Program Files\PostgreSQL\9.4\bin"
             datastoreserver_adduser_temp = "1"
             password_postgres_temp = ""
         End If
@@ -1114,7 +1111,7 @@ Public Class UICrawlerAgent
         TextBoxDataStoreServerPortNumber.Text = DataStoreServerPort_temp
         TextBoxUsername.Text = LocalAccount_temp
         TextBoxPassword.Text = password_postgres_temp
-        TextBoxPostgrePath.Text = postgrelocalpassword_temp
+        TextBoxPostgrePath.Text = postgrepath_temp
         TextBoxUICSharePath.Text = uicshare_path_temp
 
         If (uicshare_path_issharedtemp = "1") Then
@@ -1137,7 +1134,7 @@ Public Class UICrawlerAgent
         LoginInfo.UserLawPassword = password_postgres_temp
         LoginInfo.UserPassword = LoginInfo.UserLawPassword
         LoginInfo_LS = LoginInfo
-        UICrawlerCommon.PostgreSQLPath_root = postgrelocalpassword_temp
+        UICrawlerCommon.PostgreSQLPath_root = postgrepath_temp
         taskpath_root = uicshare_path_temp
         Me.Show()
         WindowState = FormWindowState.Normal
@@ -1178,8 +1175,8 @@ Public Class UICrawlerAgent
             apprealtime = Int(UICrawlerCommon.PSQLResult.Item("realtime"))
 
             uitext_temp = uitext_temp.Replace(Environment.NewLine, "<#CR>")
-            uitext_temp = uitext_temp.Replace(Chr(13), "<#CR>")
-            uitext_temp = uitext_temp.Replace(Chr(10), "<#CR>")
+            uitext_temp = uitext_temp.Replace(vbCr, "<#CR>")
+            uitext_temp = uitext_temp.Replace(vbLf, "<#CR>")
 
             'Prv Order Enter check start
             uitext_settext_temp = ""
@@ -1266,9 +1263,8 @@ Public Class UICrawlerAgent
         Dim jpgdata_temp As String
         Dim md5_temp_ssp As String
         Dim appWinid_temp As String
-        Dim si As New ProcessStartInfo()
 
-        appWinid_temp = CStr(0)
+        appWinid_temp = "0"
 
         sqlstr_temp = "select * from " & appnameid & " where id = " & Str(f_prvid) & ";"
         If UICrawlerCommon.PSQLExistRecord(LoginInfo, user_name_current, sqlstr_temp) Then
@@ -1438,8 +1434,8 @@ Public Class UICrawlerAgent
             realtime_temp = Int(UICrawlerCommon.PSQLResult.Item("realtime"))
 
             uitext_temp = uitext_temp.Replace(Environment.NewLine, "<#CR>")
-            uitext_temp = uitext_temp.Replace(Chr(13), "<#CR>")
-            uitext_temp = uitext_temp.Replace(Chr(10), "<#CR>")
+            uitext_temp = uitext_temp.Replace(vbCr, "<#CR>")
+            uitext_temp = uitext_temp.Replace(vbLf, "<#CR>")
 
             'Prv Order Enter check start
             uitext_settext_temp = ""

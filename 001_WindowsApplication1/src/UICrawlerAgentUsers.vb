@@ -36,10 +36,6 @@ Public Class UICrawlerAgentUsers
 
     Public Sub UserDBList()
         'DataGridView
-        Dim ColumnCell(6) As String
-        Dim date_now As Date = Date.Now
-        Dim style As DataGridViewCellStyle = New DataGridViewCellStyle
-        Dim date_today As Date = date_now.Date
         Dim usernamelist As New List(Of String)
         Dim sqlcmd As String
         DataGridViewUsers.Rows.Clear()
@@ -116,10 +112,10 @@ Public Class UICrawlerAgentUsers
                 PSQLConnectExecute(LoginInfo_PSQLROOT, DBName_uitest, sqlcmd)
 
                 '2.FTPへのユーザの削除
-                Dim ftpaddcmd As String
-                ftpaddcmd = """C:\Program Files\Simple FTP Server\bin\"
-                ftpaddcmd &= "ftcdel.exe"" -u " & QuoteArgument(selectedusername)
-                Doscmd_execute(ftpaddcmd)
+                Dim ftpdelcmd As String
+                ftpdelcmd = """C:\Program Files\Simple FTP Server\bin\"
+                ftpdelcmd &= "ftcdel.exe"" -u " & QuoteArgument(selectedusername)
+                Doscmd_execute(ftpdelcmd)
 
             End If
         Next
